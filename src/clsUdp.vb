@@ -1,0 +1,124 @@
+''' <summary>
+''' Settings of one UDP endpoint, told apart by Order. Its enabled state is bit Order of a byte
+''' mask.
+''' </summary>
+Public Class clsUdp
+
+#Region "     Variables"
+
+  Private m_Order As Byte
+  Private strErrTitle As String = "Error!  Obj " & Me.ToString & " - " & frmMain.ProgramName
+
+  Private m_BaseName As String = "UdpMode" 'Reserve
+  Private m_RemoteIP As Byte() = {0, 0, 0, 0} 'RemoteIP, Retension
+  Private m_RemotePort As UInt16 = 1  '1,Port Id (1 ~ 65535)
+  Private m_UdpEnable As Byte 'IF Enable Then Set Byte Bit Order as 1
+
+#End Region
+
+  Public Sub New(ByVal Order As Byte, ByRef UdpEnable As Byte)  'ByRef of [m_UdpEnable]:mean Reference
+
+    MyBase.new()
+    m_Order = Order
+    ' Order 0 gives BaseName "UdpMode0".
+    m_BaseName &= Order.ToString
+    m_UdpEnable = UdpEnable
+
+  End Sub
+
+#Region " Field Properties "
+
+  Public ReadOnly Property Order() As Byte
+    Get
+      Return m_Order
+    End Get
+  End Property
+  Public ReadOnly Property BaseName() As String
+    Get
+      Return m_BaseName
+    End Get
+  End Property
+  Public Property RemoteIPBytArr() As Byte()
+    Get
+      Return m_RemoteIP
+    End Get
+    Set(ByVal Value As Byte())
+      ' Only exactly four bytes are accepted. The given array itself is kept, so later changes to
+      ' it show here.
+      If Value.Length = 4 Then
+        m_RemoteIP = Value
+      Else
+        MessageBox.Show("Error! Property RemoteIPBytArr : Set value Incorrect(Dimension incorrect).", _
+                strErrTitle, MessageBoxButtons.OK)
+      End If
+    End Set
+  End Property
+  Public Property RemoteIP() As String  '192.168.0.1
+    Get
+      Return m_RemoteIP(0).ToString & "." & _
+              m_RemoteIP(1).ToString & "." & _
+                m_RemoteIP(2).ToString & "." & _
+                  m_RemoteIP(3).ToString
+    End Get
+    Set(ByVal Value As String)  '192.168.0.1
+      Dim strArr() As String = Value.Split(".")
+      ' More than four dot-separated parts rejects the whole value before any byte is written.
+      If strArr.Length > 4 Then
+        MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Dimension incorrect).", _
+                strErrTitle, MessageBoxButtons.OK)
+        Exit Property
+      End If
+      Dim s As String
+      Dim n As Integer
+      Dim i As Integer = 0
+      For Each s In strArr
+        ' A non-numeric part shows a message and ends the set.
+        If IsNumeric(s) Then
+          n = Integer.Parse(s)
+          If n >= 0 And n <= 255 Then m_RemoteIP(i) = CType(n, Byte)
+        Else
+          MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Input isn't Numeric).", _
+                  strErrTitle, MessageBoxButtons.OK)
+          Exit Property
+        End If
+        i += 1
+      Next
+    End Set
+  End Property
+  Public Property RemotePort() As UInt16
+    Get
+      Return m_RemotePort
+    End Get
+    Set(ByVal Value As UInt16)
+      ' Port 0 is refused. The upper bound is the UInt16 maximum.
+      If Value >= 1 AndAlso Value <= 65535 Then
+        m_RemotePort = Value
+      Else
+        MessageBox.Show("Error! Property RemotePort : Value Out Of Range = " & Value.ToString, _
+                strErrTitle, MessageBoxButtons.OK)
+      End If
+    End Set
+  End Property
+  Public Property Enable() As Boolean
+    Get
+      ' Tests bit Order of the mask, e.g. mask 4 reads True only for Order 2.
+      If CType(CType(m_UdpEnable, Int64) And CType(Math.Pow(2, Order), Int64), Int64) = Math.Pow(2, Order) Then
+        Return True
+      Else
+        Return False
+      End If
+    End Get
+    Set(ByVal Value As Boolean)
+      If Value = True Then
+        m_UdpEnable = CType(CType(m_UdpEnable, Int64) Or CType(Math.Pow(2, Order), Int64), Byte)
+      ElseIf Value = False Then
+        ' ANDs with the complement of 2^Order, e.g. mask 6 with Order 2 becomes 2.
+        m_UdpEnable = CType(CType(m_UdpEnable, Int64) And (Not CType(Math.Pow(2, Order), Int64)), Byte)
+      End If
+    End Set
+  End Property
+
+#End Region
+
+
+End Class
