@@ -35,5 +35,6 @@ Public Interface ILanMduable
     Property Name() As String
     Property Netmask() As String
     Property DefaultGateway() As String
+    Property EnableDHCP() As Byte
     Property PortCfg() As clsPortCfg
 End Interface

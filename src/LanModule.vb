@@ -537,7 +537,7 @@ Public Class LanModule
     ''' <summary>
     ''' Có sử dụng cấp IP động hay không
     ''' </summary>
-    Public Shadows Property EnableDHCP() As Byte
+    Public Shadows Property EnableDHCP() As Byte Implements ILanMduable.EnableDHCP
 
         Get
             ' The base value is narrowed to a byte because the image stores DHCP as the single

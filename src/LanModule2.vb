@@ -55,9 +55,9 @@ Public Class LanModule2
     End Property
     ''' <summary>
     ''' Exposes the base enmEnable value as a raw byte so it can be stored directly at image byte
-    ''' 164. This property is not part of ILanMduable.
+    ''' 164.
     ''' </summary>
-    Public Shadows Property EnableDHCP() As Byte
+    Public Shadows Property EnableDHCP() As Byte Implements ILanMduable.EnableDHCP
         Get
             Return CByte(MyBase.EnableDHCP)
         End Get

@@ -53,7 +53,7 @@ Public Class LanModuleV11
         End Set
     End Property
 
-    Public Property EnableDHCP As Byte
+    Public Property EnableDHCP As Byte Implements ILanMduable.EnableDHCP
         Get
             Return CByte(MyBase.EnableDHCP)
         End Get

@@ -315,7 +315,7 @@ Public Class clsUsbMduV1_1
                 .Parity = CType(bytRecv(2), clsPortCfg.enmParity)
                 .StopBit = CType(bytRecv(3), clsPortCfg.enmStopBit)
                 .Flow = CType(bytRecv(4), clsPortCfg.enmFlow)
-                .TypCon = CType(bytRecv(5), ConnectionType)
+                .TypCon = CType(bytRecv(5), clsPortCfg.ConnectionType)
             End With
 
             With Me

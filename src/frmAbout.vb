@@ -12,7 +12,7 @@ Public Class frmAbout
 
     End Sub
 
-    Private Sub llbWeb_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub llbWeb_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbWeb.LinkClicked
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub
 

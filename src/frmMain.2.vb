@@ -367,19 +367,19 @@ Partial Public Class frmMain
         For Each ro As DataGridViewRow In dgvMdu.Rows
             ' Grid rows are 0-based and Data is indexed from 1.
             Dim maxVss As ILanMduable = Data(ro.Index + 1)
-            ro.Cells(dgvMdu.Columns("ColMduName").Index).Value = maxVss.Name
-            ro.Cells(dgvMdu.Columns("ColMac").Index).Value = maxVss.MacAddress
-            ro.Cells(dgvMdu.Columns("ColCom").Index).Value = maxVss.KeyIP
+            ro.Cells(dgvMdu.Columns("cModuleName").Index).Value = maxVss.Name
+            ro.Cells(dgvMdu.Columns("cMacAddress").Index).Value = maxVss.MacAddress
+            ro.Cells(dgvMdu.Columns("cIPAddress").Index).Value = maxVss.KeyIP
         Next
         If (Data.Modules.Count = 0) Then
-            tpg1.Enabled = False
+            spc1.Panel1.Enabled = False
             RefreshDetail(False)
         Else
             If (Not (mduSelected Is Nothing)) Then
                 For Each ro As DataGridViewRow In dgvMdu.Rows
                     ' The earlier selection is matched by MAC address, so it survives a new search
                     ' that changes IPs or order. If no row matches, no row is selected here.
-                    If (mduSelected.MacAddress = ro.Cells(dgvMdu.Columns("ColMac").Index).Value) Then
+                    If (mduSelected.MacAddress = ro.Cells(dgvMdu.Columns("cMacAddress").Index).Value) Then
                         ro.Selected = True
                         GoTo labelShowList
                     End If
@@ -390,7 +390,7 @@ Partial Public Class frmMain
             End If
 labelShowList:
             RefreshDetail(True)
-            tpg1.Enabled = True
+            spc1.Panel1.Enabled = True
         End If
     End Sub
 
@@ -430,7 +430,7 @@ labelShowList:
         If xn IsNot Nothing And TypeOf xn Is Xml.XmlElement Then
             Dim _index As UInt32 = 0
             Dim temp As Xml.XmlNode
-            For Each str In strTags
+            For Each str As String In strTags
                 If _index > 0 Then
                     temp = xn.SelectSingleNode(strTags(_index))
                     If temp IsNot Nothing And TypeOf temp Is Xml.XmlElement Then

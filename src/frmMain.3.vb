@@ -286,7 +286,7 @@ Partial Public Class frmMain
 
     Dim InitialFileHelp As String = "RC33 Utility.pdf"
     Dim InitialFileName As String = "Initial.xml"
-    Dim Data As New clsDataCfg
+    Friend Data As New clsDataCfg
     Dim frmAbout1 As New frmAbout
     Private Sub tsmiAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAbout.Click
         frmAbout1.ShowDialog()
