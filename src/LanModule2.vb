@@ -399,7 +399,7 @@ Public Class LanModule2
             Array.ConstrainedCopy(ModeArr, 0, packet, 1, 4)
 
             ' SendPacket
-            frmMain.udpClient.Send(packet, packet.Length, "255.255.255.255", 8888)
+            frmMain.udpClient.Send(packet, packet.Length, frmMain.BroadcastIP, 8888)
 
             ' Receive response
             Console.WriteLine("Waiting for response")

@@ -119,7 +119,7 @@ Public MustInherit Class ModuleDevice
             Dim enableNum As Byte = 0
 
             Dim client As clsTcpClient
-            ' Counts in a Byte. The constructor makes eight entries, but callers can add more
+            ' Counts in a Byte. The constructor makes four entries, but callers can add more
             ' through TcpClients, and VB's default overflow checking throws once the count passes
             ' 255.
             For Each client In m_TcpClients
@@ -875,13 +875,14 @@ Public MustInherit Class ModuleDevice
     ''' </summary>
     Public Sub New()
         Dim index As Byte
-        ' Exactly eight client slots, with indices 0 to 7 in list order.
-        For index = 0 To 8 - 1
+        ' Exactly four client slots, one for each row of the forms, with indices 0 to 3 in list
+        ' order.
+        For index = 0 To 4 - 1
             m_TcpClients.Add(New clsTcpClient(index, Me.m_TcpClientsEnable))
         Next
 
-        ' Exactly eight server slots, with indices 0 to 7 in list order.
-        For index = 0 To 8 - 1
+        ' Exactly four server slots, with indices 0 to 3 in list order.
+        For index = 0 To 4 - 1
             m_TcpServers.Add(New clsTcpServer(index, Me.m_TcpServersEnable))
         Next
     End Sub

@@ -376,17 +376,17 @@ Partial Public Class frmConfig
                         Case "TCP (Server)"
                             .ConnectMode = ModuleDevice.enmConnectMode.TCP_Server
                     End Select
-                    ' Eight slots are switched here, so TcpClients and TcpServers must hold at
-                    ' least eight entries. The first SelectedIndex + 1 are enabled; for example,
+                    ' Four slots are switched here, so TcpClients and TcpServers must hold at
+                    ' least four entries. The first SelectedIndex + 1 are enabled; for example,
                     ' index 1 enables slots 0 and 1.
-                    For i = 0 To 7
+                    For i = 0 To 3
                         If i <= cmbTcpcNum.SelectedIndex Then
                             .TcpClients(i).Enable = True
                         Else
                             .TcpClients(i).Enable = False
                         End If
                     Next
-                    For i = 0 To 7
+                    For i = 0 To 3
                         If i <= cmbTcpServerNum.SelectedIndex Then
                             .TcpServers(i).Enable = True
                         Else

@@ -79,6 +79,7 @@ Partial Class frmMain
     Friend WithEvents pnlBase As System.Windows.Forms.Panel
     Friend WithEvents ctmsMdu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents tsmiSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAddMdu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiRd As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiReset As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmiLanSearch As System.Windows.Forms.ToolStripMenuItem

@@ -7,6 +7,12 @@ Partial Public Class frmMain
     ''' </summary>
     Public Shared ReadOnly ProgramName As String = "Zaldedor RC33 Utility"
 
+    ''' <summary>
+    ''' Where the search and LanModule2 send their requests. Initial.cnf may name another address in
+    ''' ZALDEDOR/Common/Broadcast.
+    ''' </summary>
+    Public BroadcastIP As String = "255.255.255.255"
+
 #Region "Method"
 #Region "Module CFG"
     ''' <summary>Search and Read MDU Config</summary>
@@ -39,7 +45,7 @@ Partial Public Class frmMain
             buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, "255.255.255.255", 8888)
+            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.0")
             Dim loopCount As Integer = 1
             ' The loop ends only when Receive throws. A reply with Err.Number 5 ends this round,
@@ -129,7 +135,7 @@ Partial Public Class frmMain
             buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, "255.255.255.255", 8888)
+            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.1")
             loopCount = 1
             Do While True
@@ -204,7 +210,7 @@ Partial Public Class frmMain
             buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, "255.255.255.255", 8888)
+            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.2")
             loopCount = 1
             Do While True
@@ -471,6 +477,8 @@ labelShowList:
                     Else
                         bolEnableMac = False
                     End If
+                    strTemp = ReadTag(xDoc, "ZALDEDOR", "Common", "Broadcast")
+                    If strTemp <> "" Then BroadcastIP = strTemp
                 End If
             Catch ex As Exception
                 bolEnableMac = False

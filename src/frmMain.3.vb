@@ -146,6 +146,21 @@ Partial Public Class frmMain
             pnlBase.Enabled = True
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Asks for an IP with frmAddMdu, whose checks refuse a wrong, broadcast or listed one, then
+    ''' reads the module at that IP and lists it.
+    ''' </summary>
+    Private Sub tsmiAddMdu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsmiAddMdu.Click
+        Dim fAdd As New frmAddMdu
+        fAdd.ShowDialog()
+        If fAdd.IP = "" Then Exit Sub
+        Dim mdu As New LanModule(Data.Modules.Count + 1, fAdd.IP)
+        If mdu.ReadModule() Then
+            Data.Modules.Add(mdu, fAdd.IP)
+            ShowList()
+        End If
+    End Sub
 #End Region
 
 #Region "Read Module"

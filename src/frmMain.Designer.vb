@@ -324,6 +324,7 @@ Partial Class frmMain
         Me.tsmiSetDef = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator
         Me.tsmiSearch = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmiAddMdu = New System.Windows.Forms.ToolStripMenuItem
         Me.tmrClr = New System.Windows.Forms.Timer(Me.components)
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
         Me.tmrTmOut = New System.Windows.Forms.Timer(Me.components)
@@ -3649,9 +3650,9 @@ Partial Class frmMain
         '
         'ctmsMdu
         '
-        Me.ctmsMdu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCfg, Me.tsmiRd, Me.tsmiReset, Me.tsmiSetDef, Me.ToolStripSeparator8, Me.tsmiSearch})
+        Me.ctmsMdu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiCfg, Me.tsmiRd, Me.tsmiReset, Me.tsmiSetDef, Me.ToolStripSeparator8, Me.tsmiSearch, Me.tsmiAddMdu})
         Me.ctmsMdu.Name = "ctmsCd"
-        Me.ctmsMdu.Size = New System.Drawing.Size(147, 120)
+        Me.ctmsMdu.Size = New System.Drawing.Size(147, 142)
         '
         'tsmiCfg
         '
@@ -3696,6 +3697,12 @@ Partial Class frmMain
         Me.tsmiSearch.Name = "tsmiSearch"
         Me.tsmiSearch.Size = New System.Drawing.Size(146, 22)
         Me.tsmiSearch.Text = "Search Module"
+        '
+        'tsmiAddMdu
+        '
+        Me.tsmiAddMdu.Name = "tsmiAddMdu"
+        Me.tsmiAddMdu.Size = New System.Drawing.Size(146, 22)
+        Me.tsmiAddMdu.Text = "Add Module"
         '
         'tmrClr
         '
