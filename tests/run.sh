@@ -1,0 +1,9 @@
+#!/bin/sh
+# Builds the program, the stand-ins and the tests, then runs the tests as README says: inside a
+# network namespace that has only loopback, under a virtual display.
+set -e
+cd "$(dirname "$0")/.."
+dotnet build tests/Tests.vbproj -nologo -v q
+gcc -shared -fPIC -o stubs/ptyshim.so stubs/ptyshim.c -ldl
+cd tests
+exec unshare -n sh -c "ip link set lo up; MONO_IOMAP=all LD_PRELOAD=$PWD/../stubs/ptyshim.so xvfb-run -a -s '-screen 0 1024x768x24' mono $HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe bin/Debug/net48/Tests.dll $*"
