@@ -4,6 +4,23 @@ Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>All tests share the form thread; at the end its forms are let go while the display is there.</summary>
+<CollectionDefinition("Ui")>
+Public Class UiCollection
+    Implements ICollectionFixture(Of UiCollection), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub()
+                   For Each form As Form In Application.OpenForms.Cast(Of Form).ToList
+                       form.Dispose()
+                   Next
+                   GC.Collect()
+                   GC.WaitForPendingFinalizers()
+               End Sub)
+    End Sub
+
+End Class
+
 ''' <summary>
 ''' Runs the tests' form work on one thread, as the program does: the forms' default instances
 ''' (frmMain as the module classes reach it) belong to the thread that makes them.
@@ -17,6 +34,9 @@ Public Module Ui
 
     ''' <summary>The text of every message box shown, each answered with its first button (OK).</summary>
     Public ReadOnly Boxes As New List(Of String)
+
+    ''' <summary>What the main form showed right after the start: name and baud rate details, MAC button.</summary>
+    Public StartDetails() As String
 
     ''' <summary>Answers a dialog of the program's own other than a message box, when set.</summary>
     Public Answer As Action(Of Form)
@@ -49,6 +69,7 @@ Public Module Ui
                      End Sub)
             done.Wait()
         End Using
+        If failure IsNot Nothing AndAlso Boxes.Count > 0 Then Console.WriteLine("Message boxes shown: " & String.Join(" | ", Boxes))
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -57,9 +78,14 @@ Public Module Ui
         If main Is Nothing Then
             Dim appType As Type = GetType(frmMain).Assembly.GetType("My.MyApplication")
             Dim app As Object = Activator.CreateInstance(appType, True)
-            appType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+            ' Port 8888 is held while the form binds its own, as the stand-in modules need it on
+            ' their addresses here, as modules on other machines would have it.
+            Using New Net.Sockets.UdpClient(8888)
+                appType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+            End Using
             main = CType(appType.GetProperty("MainForm", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(app), frmMain)
             main.Show()
+            StartDetails = {main.lblName.Text, main.lblBaudRate.Text, CStr(main.btnWrMac.Visible)}
             Clicker = New Windows.Forms.Timer With {.Interval = 100}
             Clicker.Start()
         End If

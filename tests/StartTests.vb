@@ -1,3 +1,4 @@
+<Collection("Ui")>
 Public Class StartTests
 
     <Fact>
@@ -8,9 +9,7 @@ Public Class StartTests
                    Assert.Equal(1, form.tbcSelCon.SelectedIndex)
                    Assert.Equal({"File", "Select Connection", "Module", "Help"}, form.msp1.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text.Replace("&", "")).ToArray)
                    Assert.Equal({"Module Name", "Mac Address", "IP Address"}, form.dgvMdu.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray)
-                   Assert.Equal("...", form.lblName.Text)
-                   Assert.Equal("...", form.lblBaudRate.Text)
-                   Assert.False(form.btnWrMac.Visible)
+                   Assert.Equal({"...", "...", "False"}, Ui.StartDetails)
                End Sub)
     End Sub
 

@@ -15,6 +15,9 @@ Public Class StandInModule
     ''' <summary>The LAN address the module answers from.</summary>
     Public IP As String
 
+    ''' <summary>The serial number a V1.2 module answers to: the one it had at its last start.</summary>
+    Private station As String
+
     ''' <summary>Block sizes of the serial block protocols, block 1 first.</summary>
     Private ReadOnly Blocks() As Integer
 
@@ -26,6 +29,7 @@ Public Class StandInModule
         If usb AndAlso layout = "V1.1" Then Blocks = {32, 48, 28, 16, 28, 6}
         Factory = FactoryImage(number)
         Image = CType(Factory.Clone, Byte())
+        station = Func.ToStr(Image, 24, 4)
     End Sub
 
 #Region "Factory images"
@@ -132,8 +136,8 @@ Public Class StandInModule
         Dim head As Integer = If(Layout = "V1.2", 9, 5)
         If req.Length < head Then Return Nothing
         If Layout = "V1.2" Then
-            Dim station As String = Text.Encoding.ASCII.GetString(req, 1, 4)
-            If station <> "FFFF" AndAlso station <> Func.ToStr(Image, 24, 4) Then Return Nothing
+            Dim addressed As String = Func.ToStr(req, 1, 4)
+            If addressed <> "FFFF" AndAlso addressed <> station Then Return Nothing
         End If
         Dim address As Integer = Func.ToUInt16(req, head - 4) - 257
         Dim size As Integer = Func.ToUInt16(req, head - 2) - 257
@@ -172,6 +176,7 @@ Public Class StandInModule
 
     Private Sub Control(ByVal pid As Byte)
         If pid = &H98 Then Image = CType(Factory.Clone, Byte())
+        If pid = &H96 Then station = Func.ToStr(Image, 24, 4)
         Console.WriteLine("{0} {1}: {2}", Layout, If(Usb, "usb", IP), If(pid = &H96, "reset", If(pid = &H97, "save", "default")))
     End Sub
 #End Region
