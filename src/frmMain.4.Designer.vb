@@ -5,7 +5,7 @@ Partial Class frmMain
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Panel7 As System.Windows.Forms.Panel
     Friend WithEvents txtSerial As System.Windows.Forms.TextBox
-    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents SerialPort1 As SerialPort
     Friend WithEvents tmrTmOut As System.Windows.Forms.Timer
     Friend WithEvents btnWrSerial As System.Windows.Forms.Button
     Friend WithEvents tsmiSelCon As System.Windows.Forms.ToolStripMenuItem

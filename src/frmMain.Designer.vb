@@ -326,7 +326,7 @@ Partial Class frmMain
         Me.tsmiSearch = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmiAddMdu = New System.Windows.Forms.ToolStripMenuItem
         Me.tmrClr = New System.Windows.Forms.Timer(Me.components)
-        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.SerialPort1 = New SerialPort(Me.components)
         Me.tmrTmOut = New System.Windows.Forms.Timer(Me.components)
         Me.spcIOConf.Panel1.SuspendLayout()
         Me.spcIOConf.Panel2.SuspendLayout()

@@ -120,23 +120,27 @@ Module Program
 
     ''' <summary>
     ''' Enters module n as a USB serial driver does: UsbKey\RC33_000n\Device Parameters\PortName and
-    ''' a \Device\USBSER value in SERIALCOMM. Mono opens keys by their lower-case names but lists
-    ''' folders as they are, so an upper-case folder stands beside the key to be listed.
+    ''' a \Device\USBSER value in SERIALCOMM. Mono opens keys by their lower-case folder names but
+    ''' lists folders as they are, so an upper-case folder stands beside the key to be listed. The
+    ''' USB key's folders are written directly, as the stand-in owns that whole key.
     ''' </summary>
     Private Sub Register(ByVal n As Integer, ByVal portName As String)
         Dim instance As String = "RC33_" & n.ToString("0000")
-        Using key As RegistryKey = Registry.LocalMachine.CreateSubKey(UsbKey & "\" & instance & "\Device Parameters")
-            key.SetValue("PortName", portName)
-        End Using
-        Directory.CreateDirectory(MachineRegistry & UsbKey.ToLower.Replace("\", "/") & "/" & instance)
+        Dim parameters As String = UsbFolder() & "/" & instance.ToLower & "/device parameters"
+        Directory.CreateDirectory(UsbFolder() & "/" & instance)
+        Directory.CreateDirectory(parameters)
+        File.WriteAllText(parameters & "/values.xml", String.Format("<values><value name=""PortName"" type=""string"">{0}</value></values>", portName))
         Using key As RegistryKey = Registry.LocalMachine.CreateSubKey(SerialComm)
             key.SetValue("\Device\USBSER" & n.ToString("000"), portName)
         End Using
     End Sub
 
+    Private Function UsbFolder() As String
+        Return MachineRegistry & UsbKey.ToLower.Replace("\", "/")
+    End Function
+
     Private Sub ClearRegistry()
-        Dim folder As String = MachineRegistry & UsbKey.ToLower.Replace("\", "/")
-        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        If Directory.Exists(UsbFolder) Then Directory.Delete(UsbFolder, True)
         Using key As RegistryKey = Registry.LocalMachine.CreateSubKey(SerialComm)
             For Each name As String In key.GetValueNames
                 If name.StartsWith("\Device\USBSER") Then key.DeleteValue(name)
@@ -154,10 +158,13 @@ Module Program
         Dim writer As New FileStream(moduleEnd, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
         Start(Sub()
                   Dim buffer(4095) As Byte
-                  Do
-                      Dim count As Integer = reader.Read(buffer, 0, buffer.Length)
-                      If count > 0 Then received.Add(buffer.Take(count).ToArray)
-                  Loop
+                  Try
+                      Do
+                          Dim count As Integer = reader.Read(buffer, 0, buffer.Length)
+                          If count > 0 Then received.Add(buffer.Take(count).ToArray)
+                      Loop
+                  Catch ex As IOException ' the line is gone: socat has ended
+                  End Try
               End Sub)
         Start(Sub()
                   Dim frame As New List(Of Byte)
