@@ -70,12 +70,13 @@ Public Class LanTests
                            Assert.True(mdu.ReadModule)
                            Assert.Equal("02:04:06:08:0A:0" & i, mdu.MacAddress)
                            Assert.Equal("77" & i, CallByName(mdu, "SerialNumber", CallType.Get))
-                           Assert.True(mdu.SetDefaultModule AndAlso mdu.SaveModule AndAlso mdu.ResetModule)
+                           mdu.Name = "Custom"
+                           Assert.True(mdu.WriteModule AndAlso mdu.SetDefaultModule AndAlso mdu.SaveModule AndAlso mdu.ResetModule)
                        Next
                        Assert.Empty(Ui.Boxes)
                        Search()
-                       Assert.Equal({"LAN-V1.0 00:1A:2B:3C:00:01 127.0.0.2", "LAN-V1.1 00:1A:2B:3C:00:02 127.0.0.3", "LAN-V1.2 00:1A:2B:3C:00:03 127.0.0.4"}, Rows(form))
-                       Assert.Equal("0003", CallByName(form.Data(3), "SerialNumber", CallType.Get))
+                       Assert.Equal({"LAN-V1.0 02:04:06:08:0A:01 127.0.0.2", "LAN-V1.1 02:04:06:08:0A:02 127.0.0.3", "LAN-V1.2 02:04:06:08:0A:03 127.0.0.4"}, Rows(form))
+                       Assert.Equal("773", CallByName(form.Data(3), "SerialNumber", CallType.Get))
                    End Sub)
         End Using
     End Sub

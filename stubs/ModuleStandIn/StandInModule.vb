@@ -2,8 +2,9 @@
 ''' Stand-in for one RC33 module (a device, not rebuilt here): it keeps its configuration image in
 ''' memory and answers the requests the utility sends, over LAN (UDP) or USB (serial line), in the
 ''' layout of its version: "V1.0", "V1.1" or "V1.2" (whose image reports version V2.0.0).
-''' Writes change the image, Default brings the factory image back, Reset applies the IP address
-''' the image holds (LAN). A request in a form the module does not speak gets no answer.
+''' Writes change the image, Default brings the factory settings back (the module's identity
+''' stays), Reset applies the IP address the image holds (LAN). A request in a form the module does
+''' not speak gets no answer.
 ''' </summary>
 Public Class StandInModule
 
@@ -21,12 +22,17 @@ Public Class StandInModule
     ''' <summary>Block sizes of the serial block protocols, block 1 first.</summary>
     Private ReadOnly Blocks() As Integer
 
+    ''' <summary>Where the image holds module name, version, serial number and MAC, which Default keeps.</summary>
+    Private ReadOnly IdentityAt, IdentityLength As Integer
+
     Public Sub New(ByVal layout As String, ByVal usb As Boolean, ByVal ip As String, ByVal number As Integer)
         Me.Layout = layout
         Me.Usb = usb
         Me.IP = ip
         If usb AndAlso layout = "V1.0" Then Blocks = {29, 6, 8, 32, 1, 28, 6}
         If usb AndAlso layout = "V1.1" Then Blocks = {32, 48, 28, 16, 28, 6}
+        IdentityAt = If(layout = "V1.2", 0, If(usb, If(layout = "V1.0", 76, 124), If(layout = "V1.0", 96, 256)))
+        IdentityLength = If(layout = "V1.2", 128, If(layout = "V1.0" AndAlso Not usb, 36, 34))
         Factory = FactoryImage(number)
         Image = CType(Factory.Clone, Byte())
         station = Func.ToStr(Image, 24, 4)
@@ -175,7 +181,11 @@ Public Class StandInModule
     End Function
 
     Private Sub Control(ByVal pid As Byte)
-        If pid = &H98 Then Image = CType(Factory.Clone, Byte())
+        If pid = &H98 Then
+            Dim identity() As Byte = Image
+            Image = CType(Factory.Clone, Byte())
+            Array.Copy(identity, IdentityAt, Image, IdentityAt, IdentityLength)
+        End If
         If pid = &H96 Then station = Func.ToStr(Image, 24, 4)
         Console.WriteLine("{0} {1}: {2}", Layout, If(Usb, "usb", IP), If(pid = &H96, "reset", If(pid = &H97, "save", "default")))
     End Sub

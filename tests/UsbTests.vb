@@ -1,0 +1,205 @@
+Imports System.IO
+Imports System.Threading
+
+''' <summary>USB jobs against the stand-in modules on pseudo-terminal pairs.</summary>
+<Collection("Ui")>
+Public Class UsbTests
+
+    ''' <summary>Opens the program's end of stand-in module n, as OpenPort does, with the class of its protocol.</summary>
+    Private Function Attach(ByVal form As frmMain, ByVal n As Integer, ByVal mdu As IUsbMduable) As frmMain
+        If form.SerialPort1.IsOpen Then form.SerialPort1.Close()
+        form.SerialPort1.PortName = "/tmp/rc33-usb-" & n
+        form.SerialPort1.Open()
+        form.Data.mduUSB = mdu
+        Ui.Invoke(form, "ShowFormVersion")
+        Return form
+    End Function
+
+    Private Function NewOfSameKind(ByVal mdu As IUsbMduable) As IUsbMduable
+        Return CType(Activator.CreateInstance(mdu.GetType), IUsbMduable)
+    End Function
+
+    <Fact>
+    Public Sub ConnectFindsTheRegisteredModuleFillsThePageAndDisconnects()
+        Using New StandIn("usb", "V1.2")
+            Ui.Run(Sub()
+                       Dim form As frmMain = Ui.MainForm
+                       form.tsbSelCon.SelectedIndex = 0
+                       Assert.True(form.tsmiUsbRd.Available)
+                       Ui.Invoke(form, "tsbCon_Click", Nothing, EventArgs.Empty)
+                       Assert.Equal({"Connect module succeeded."}, Ui.Boxes)
+                       Assert.IsType(Of clsUsbMduV1_2)(form.Data.mduUSB)
+                       Assert.Equal({"Disconnect", "USB-V1.2", "RC33", "V2.0.0", "0001", "3C"}, {form.tsbUsbCon.Text, form.txtName.Text, form.lblMduName.Text, form.ModuleVersionLabel.Text, form.txtSerial.Text, form.txtMac4.Text})
+                       Ui.Invoke(form, "tsbCon_Click", Nothing, EventArgs.Empty)
+                       Assert.Equal("Connect", form.tsbUsbCon.Text)
+                       Assert.False(form.SerialPort1.IsOpen)
+                       form.tsbSelCon.SelectedIndex = 1
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EachProtocolReadsWritesAndReboots()
+        Using New StandIn("usb", "V1.0", "V1.1", "V1.2")
+            Ui.Run(Sub()
+                       Dim modules() As IUsbMduable = {New UsbModuleV1, New clsUsbMduV1_1, New clsUsbMduV1_2}
+                       For i As Integer = 1 To 3
+                           Dim form As frmMain = Attach(Ui.MainForm, i, modules(i - 1))
+                           Assert.True(form.Data.mduUSB.ReadModuleConfig)
+                           Ui.Invoke(form, "RefreshControl")
+                           Assert.Equal({"USB-V1." & (i - 1), "127.0.0." & (i + 1), "115200", "64"}, {form.txtName.Text, form.IpAddressBox.Text, form.cmbBaudRate.Text, form.nudPakLen.Text})
+                           form.txtName.Text = "Written-" & i
+                           form.cmbParity.SelectedIndex = 2
+                           Assert.True(CBool(Ui.Invoke(form, "SaveFrmControl")))
+                           Assert.True(form.Data.mduUSB.WriteAllData AndAlso form.Data.mduUSB.SaveConfig AndAlso form.Data.mduUSB.ResetSystem)
+                           form.Data.mduUSB = NewOfSameKind(form.Data.mduUSB)
+                           Assert.True(form.Data.mduUSB.ReadModuleConfig)
+                           Ui.Invoke(form, "RefreshControl")
+                           Assert.Equal({"Written-" & i, "Even"}, {form.txtName.Text, form.cmbParity.Text})
+                           form.SerialPort1.Close()
+                       Next
+                       Assert.Empty(Ui.Boxes)
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EachProtocolWritesMacAndSerialAndSetsDefault()
+        Using New StandIn("usb", "V1.0", "V1.1", "V1.2")
+            Ui.Run(Sub()
+                       Dim modules() As IUsbMduable = {New UsbModuleV1, New clsUsbMduV1_1, New clsUsbMduV1_2}
+                       For i As Integer = 1 To 3
+                           Dim mdu As IUsbMduable = Attach(Ui.MainForm, i, modules(i - 1)).Data.mduUSB
+                           Assert.True(mdu.ReadModuleConfig)
+                           CallByName(mdu, "Name", CallType.Let, "Custom")
+                           Assert.True(mdu.WriteAllData AndAlso mdu.WriteMacAddress(New Byte() {2, 4, 6, 8, 10, CByte(i)}) AndAlso mdu.WriteSerialNumber("88" & i))
+                           Assert.True(mdu.LoadDefault AndAlso mdu.SaveConfig AndAlso mdu.ResetSystem)
+                           mdu = NewOfSameKind(mdu)
+                           Assert.True(mdu.ReadModuleConfig)
+                           Assert.Equal({"USB-V1." & (i - 1), "02:04:06:08:0A:0" & i, "88" & i}, {CallByName(mdu, "Name", CallType.Get), CallByName(mdu, "MacAddress", CallType.Get), CallByName(mdu, "SerialNumber", CallType.Get)})
+                           Ui.MainForm.SerialPort1.Close()
+                       Next
+                       Assert.Empty(Ui.Boxes)
+                   End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadPortAsksWhichOfTwoModulesAndReportsWhenThereIsNone()
+        Using New StandIn("usb", "V1.2", "V1.2")
+            Ui.Run(Sub()
+                       Ui.Answer = Sub(dialog)
+                                       Dim pick As frmSelectUSB = CType(dialog, frmSelectUSB)
+                                       pick.cmbSelect.SelectedIndex = 1
+                                       pick.BeginInvoke(New Action(AddressOf pick.OK_Button.PerformClick))
+                                   End Sub
+                       Assert.Equal("/tmp/rc33-usb-2", Ui.MainForm.ReadPort)
+                   End Sub)
+        End Using
+        Ui.Run(Sub() Assert.Equal("Can't Open Port", Ui.MainForm.ReadPort))
+    End Sub
+
+    ''' <summary>
+    ''' The module's end of a line played by the test: each frame the program sends is recorded and
+    ''' answered with the next of the given replies. Frames end with CR.
+    ''' </summary>
+    Private Class FakeModule
+        Implements IDisposable
+
+        Public ReadOnly Frames As New List(Of String)
+        Private ReadOnly socat As Process
+
+        Public Sub New(ByVal ParamArray replies As Byte()())
+            File.Delete("/tmp/rc33-fake") : File.Delete("/tmp/rc33-fake.module")
+            socat = Process.Start("socat", "pty,raw,echo=0,link=/tmp/rc33-fake pty,raw,echo=0,link=/tmp/rc33-fake.module")
+            Do Until File.Exists("/tmp/rc33-fake") AndAlso File.Exists("/tmp/rc33-fake.module")
+                Thread.Sleep(50)
+            Loop
+            Dim line As New FileStream("/tmp/rc33-fake.module", FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            Dim worker As New Thread(Sub()
+                                         Dim buffer(4095) As Byte
+                                         Try
+                                             For Each answer As Byte() In replies
+                                                 Dim count As Integer = 0
+                                                 Do
+                                                     count += line.Read(buffer, count, buffer.Length - count)
+                                                 Loop Until buffer(count - 1) = 13
+                                                 SyncLock Frames
+                                                     Frames.Add(Text.Encoding.ASCII.GetString(buffer, 0, count))
+                                                 End SyncLock
+                                                 line.Write(answer, 0, answer.Length)
+                                                 line.Flush()
+                                             Next
+                                         Catch ex As IOException
+                                         End Try
+                                     End Sub)
+            worker.IsBackground = True
+            worker.Start()
+            Ui.MainForm.SerialPort1.PortName = "/tmp/rc33-fake"
+            Ui.MainForm.SerialPort1.Open()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Ui.MainForm.SerialPort1.Close()
+            socat.Kill()
+        End Sub
+
+    End Class
+
+    Private Shared Function Reply(ByVal s As String) As Byte()
+        Return System.Text.Encoding.ASCII.GetBytes(s & vbCr)
+    End Function
+
+    <Fact>
+    Public Sub BinaryRepliesOfWrongLengthHeadOrBlockAreRefused()
+        Dim data() As Byte = {0, 1, 2, 0, 0, 1}
+        Dim good() As Byte = New Byte() {&H23, &H95, 2, 6}.Concat(data).Concat({13}).ToArray
+        Dim wrongHead() As Byte = CType(good.Clone, Byte()) : wrongHead(0) = &H24
+        Dim wrongBlock() As Byte = CType(good.Clone, Byte()) : wrongBlock(2) = 3
+        Ui.Run(Sub()
+                   Using New FakeModule(good.Take(10).ToArray, wrongHead, wrongBlock, good)
+                       Dim mdu As New UsbModuleV1
+                       For Each refused As Integer In {1, 2, 3}
+                           Assert.Null(mdu.SendCommandBase(IUsbMduable.enmPID.Read, 2, Nothing, 1000))
+                       Next
+                       Assert.Equal(data, mdu.SendCommandBase(IUsbMduable.enmPID.Read, 2, Nothing, 1000))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoAckIsRetriedAndReported()
+        Dim noAck() As Byte = {&H23, &H94, 4, 16, 13}
+        Ui.Run(Sub()
+                   Using fake As New FakeModule(noAck, noAck, noAck)
+                       Assert.False(New clsUsbMduV1_1().WriteBlockData(4))
+                       Assert.Equal(3, fake.Frames.Count)
+                       Assert.Equal({"Write isn't complete. Module(Block 4) isn't Ack."}, Ui.Boxes)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AReplyWhoseChecksumDoesNotMatchIsRefused()
+        Dim data As String = "52433333"
+        Ui.Run(Sub()
+                   Using New FakeModule(Reply("RREG>" & data & "00"), Reply("RREG>" & data & Func.CheckSum(data)))
+                       Dim mdu As New clsUsbMduV1_2
+                       Assert.Equal("", mdu.SendCommandBase("R", "00000004", 1000))
+                       Assert.Equal(data, mdu.SendCommandBase("R", "00000004", 1000))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FourHundredBytesAreReadIn128ByteParts()
+        Dim part As String = New String("0"c, 256)
+        Ui.Run(Sub()
+                   Using fake As New FakeModule(Reply("RREG>" & part & "00"), Reply("RREG>" & part & "00"), Reply("RREG>" & part & "00"), Reply("RREG>" & part.Substring(0, 32) & "00"))
+                       Assert.Equal(800, New clsUsbMduV1_2().CropSendCommand("R", "00000190", 128).Length)
+                       Assert.Equal({"#FFRREG00000080", "#FFRREG00800080", "#FFRREG01000080", "#FFRREG01800010"}, fake.Frames.Select(Function(f) f.TrimEnd(ChrW(13))).ToArray)
+                   End Using
+               End Sub)
+    End Sub
+
+End Class
