@@ -40,6 +40,14 @@ Partial Public Class frmConfig
 
         RefreshControl()
 
+        ' In factory mode the MAC and serial controls are unlocked here as on frmMain.
+        btnWrMac.Visible = frmMain.FactoryMode
+        btnWrSerial.Visible = frmMain.FactoryMode
+        txtSerial.ReadOnly = Not frmMain.FactoryMode
+        For Each box As TextBox In txtMac
+            box.ReadOnly = Not frmMain.FactoryMode
+        Next
+
     End Sub
 
     Private Sub btnWrite_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnWrite.Click

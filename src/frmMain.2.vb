@@ -13,6 +13,9 @@ Partial Public Class frmMain
     ''' </summary>
     Public BroadcastIP As String = "255.255.255.255"
 
+    ''' <summary>Factory mode, from Initial.cnf ZALDEDOR/Common/Inner: MAC and serial can be written.</summary>
+    Friend FactoryMode As Boolean
+
 #Region "Method"
 #Region "Module CFG"
     ''' <summary>Search and Read MDU Config</summary>
@@ -512,6 +515,7 @@ labelShowList:
             txtSerial.ReadOnly = True
         End If
 
+        FactoryMode = bolEnableMac
         dgvMdu.AllowUserToAddRows = False
         Me.Text = ProgramName
         RefreshDetail(False)
