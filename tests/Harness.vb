@@ -38,8 +38,9 @@ Public Module Ui
     ''' <summary>What the main form showed right after the start: name and baud rate details, MAC button.</summary>
     Public StartDetails() As String
 
-    ''' <summary>Answers a dialog of the program's own other than a message box, when set.</summary>
+    ''' <summary>Answers, once, each dialog of the program's own other than a message box, when set.</summary>
     Public Answer As Action(Of Form)
+    Private ReadOnly Answered As New HashSet(Of Form)
 
     Private Function StartWorker() As Thread
         Dim thread As New Thread(Sub()
@@ -64,6 +65,7 @@ Public Module Ui
                              failure = ex
                          Finally
                              Answer = Nothing
+                             Answered.Clear()
                              done.Set()
                          End Try
                      End Sub)
@@ -98,7 +100,7 @@ Public Module Ui
                 Dim text As FieldInfo = shown.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Boxes.Add(If(text Is Nothing, shown.Text, CStr(text.GetValue(shown))))
                 shown.Controls.OfType(Of Button).OrderBy(Function(b) b.Left).First.PerformClick()
-            ElseIf shown.Modal AndAlso Answer IsNot Nothing Then
+            ElseIf shown.Modal AndAlso Answer IsNot Nothing AndAlso Answered.Add(shown) Then
                 Answer(shown)
             End If
         Next

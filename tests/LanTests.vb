@@ -90,12 +90,11 @@ Public Class LanTests
                        For Each ip As String In {"127.0.0.300", "255.255.255.255", "127.0.0.2"}
                            Ui.Answer = Sub(dialog)
                                            Dim add As frmAddMdu = CType(dialog, frmAddMdu)
-                                           If add.ipdAddMdu.Text = ip Then
-                                               add.btnCancel.PerformClick()
-                                           Else
-                                               add.ipdAddMdu.Text = ip
-                                               add.BeginInvoke(New Action(AddressOf add.btnOK.PerformClick))
-                                           End If
+                                           add.ipdAddMdu.Text = ip
+                                           add.BeginInvoke(New Action(Sub()
+                                                                          add.btnOK.PerformClick()
+                                                                          If add.Visible Then add.btnCancel.PerformClick()
+                                                                      End Sub))
                                        End Sub
                            Ui.Invoke(form, "tsmiAddMdu_Click", Nothing, EventArgs.Empty)
                        Next
