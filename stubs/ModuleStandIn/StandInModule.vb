@@ -78,8 +78,10 @@ Public Class StandInModule
                 PutU16(img, 76, 7000) : PutU16(img, 78, 7001) : img(80) = 1
                 Array.Copy(mac, 0, img, 96, 6)
                 PutStr(img, 104, "RC33", 16) : PutStr(img, 120, "V1.0.0", 8) : PutStr(img, 128, serial, 4)
-            Case "V1.1 lan"
-                img = New Byte(289) {}
+            Case "V1.1 lan", "V1.1 usb"
+                ' USB blocks 1 to 3 match the LAN image's first bytes; port, packet and identity sit lower.
+                Dim port As Integer = If(Usb, 108, 128), identity As Integer = If(Usb, 124, 256)
+                img = New Byte(identity + 33) {}
                 PutStr(img, 0, name, 16) : PutIP(img, 16, IP) : PutIP(img, 20, "127.0.0.1") : PutIP(img, 24, "255.0.0.0")
                 PutU16(img, 30, 60)
                 For i As Integer = 0 To 7
@@ -88,9 +90,9 @@ Public Class StandInModule
                 PutIP(img, 64, "127.0.0.1") : PutIP(img, 68, "127.0.0.1") : PutIP(img, 72, "127.0.0.1") : PutIP(img, 76, "127.0.0.1")
                 PutU16(img, 80, 5000) : PutU16(img, 82, 7000) : PutU16(img, 84, 7001)
                 img(104) = 1 : img(105) = 1
-                PutPort(img, 128) : img(134) = 1 : PutPacket(img, 136)
-                PutStr(img, 256, "RC33", 16) : PutStr(img, 272, "V1.1.0", 8) : PutStr(img, 280, serial, 4)
-                Array.Copy(mac, 0, img, 284, 6)
+                PutPort(img, port) : img(port + 6) = 1 : PutPacket(img, port + 8)
+                PutStr(img, identity, "RC33", 16) : PutStr(img, identity + 16, "V1.1.0", 8) : PutStr(img, identity + 24, serial, 4)
+                Array.Copy(mac, 0, img, identity + 28, 6)
             Case "V1.2 lan", "V1.2 usb"
                 img = New Byte(399) {}
                 PutStr(img, 0, "RC33", 16) : PutStr(img, 16, "V2.0.0", 8) : PutStr(img, 24, serial, 4)
@@ -113,19 +115,6 @@ Public Class StandInModule
                 PutU16(img, 70, 7000) : PutU16(img, 72, 7001) : img(74) = 1 : img(75) = 2
                 PutStr(img, 76, "RC33", 16) : PutStr(img, 92, "V1.0.0", 8) : PutStr(img, 100, serial, 4)
                 Array.Copy(mac, 0, img, 104, 6)
-            Case "V1.1 usb"
-                img = New Byte(157) {}
-                PutStr(img, 0, name, 16) : PutIP(img, 16, IP) : PutIP(img, 20, "127.0.0.1") : PutIP(img, 24, "255.0.0.0")
-                PutU16(img, 30, 60)
-                For i As Integer = 0 To 7
-                    PutIP(img, 32 + i * 4, "127.0.0.1") : PutU16(img, 88 + i * 2, 6000 + i)
-                Next
-                PutIP(img, 64, "127.0.0.1") : PutIP(img, 68, "127.0.0.1") : PutIP(img, 72, "127.0.0.1") : PutIP(img, 76, "127.0.0.1")
-                PutU16(img, 80, 5000) : PutU16(img, 82, 7000) : PutU16(img, 84, 7001)
-                img(104) = 1 : img(105) = 1
-                PutPort(img, 108) : img(114) = 1 : PutPacket(img, 116)
-                PutStr(img, 124, "RC33", 16) : PutStr(img, 140, "V1.1.0", 8) : PutStr(img, 148, serial, 4)
-                Array.Copy(mac, 0, img, 152, 6)
             Case Else
                 Throw New ArgumentException("No such module layout: " & Layout)
         End Select
