@@ -39,7 +39,7 @@ Public Class UsbTests
     End Sub
 
     <Fact>
-    Public Sub EachProtocolReadsWritesAndReboots()
+    Public Sub EachProtocolIsWrittenRebootedAndReadBack()
         Using New StandIn("usb", "V1.0", "V1.1", "V1.2")
             Ui.Run(Sub()
                        Dim modules() As IUsbMduable = {New UsbModuleV1, New clsUsbMduV1_1, New clsUsbMduV1_2}
@@ -50,15 +50,15 @@ Public Class UsbTests
                            Assert.Equal({"USB-V1." & (i - 1), "127.0.0." & (i + 1), "115200", "64"}, {form.txtName.Text, form.IpAddressBox.Text, form.cmbBaudRate.Text, form.nudPakLen.Text})
                            form.txtName.Text = "Written-" & i
                            form.cmbParity.SelectedIndex = 2
-                           Assert.True(CBool(Ui.Invoke(form, "SaveFrmControl")))
-                           Assert.True(form.Data.mduUSB.WriteAllData AndAlso form.Data.mduUSB.SaveConfig AndAlso form.Data.mduUSB.ResetSystem)
+                           Ui.Invoke(form, "tsbUsbWr_Click", Nothing, EventArgs.Empty)
+                           Assert.Equal({"Are you sure to write Module ?", "Successfully. Write Module."}, Ui.Boxes)
+                           Assert.True(form.SerialPort1.IsOpen)
                            form.Data.mduUSB = NewOfSameKind(form.Data.mduUSB)
-                           Assert.True(form.Data.mduUSB.ReadModuleConfig)
-                           Ui.Invoke(form, "RefreshControl")
+                           Ui.Invoke(form, "tsbUsbRd_Click", Nothing, EventArgs.Empty)
                            Assert.Equal({"Written-" & i, "Even"}, {form.txtName.Text, form.cmbParity.Text})
                            form.SerialPort1.Close()
+                           Ui.Boxes.Clear()
                        Next
-                       Assert.Empty(Ui.Boxes)
                    End Sub)
         End Using
     End Sub
