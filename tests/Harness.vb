@@ -1,7 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>All tests share the form thread; at the end its forms are let go while the display is there.</summary>

@@ -1,6 +1,3 @@
-Imports System.Net
-Imports System.Net.Sockets
-
 ''' <summary>LAN jobs against the stand-in modules, one of each layout, on loopback.</summary>
 <Collection("Ui")>
 Public Class LanTests

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Threading
-
 ''' <summary>USB jobs against the stand-in modules on pseudo-terminal pairs.</summary>
 <Collection("Ui")>
 Public Class UsbTests

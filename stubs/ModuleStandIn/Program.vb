@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Stand-in RC33 modules on this machine, for trying and testing the utility without hardware.
 '''   lan BROADCAST LAYOUT@IP ...  one module per loopback IP on UDP port 8888, and a hub on
