@@ -107,10 +107,6 @@ Public Module Ui
         Return target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
     End Function
 
-    Public Function Field(Of T)(ByVal target As Object, ByVal name As String) As T
-        Return CType(target.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(target), T)
-    End Function
-
 End Module
 
 ''' <summary>The stand-in modules of stubs/, started for one test and stopped after it.</summary>
@@ -118,7 +114,6 @@ Public Class StandIn
     Implements IDisposable
 
     Private ReadOnly process As Process
-    Public ReadOnly Output As New List(Of String)
 
     Public Sub New(ByVal ParamArray args() As String)
         Dim build As New DirectoryInfo(Path.GetDirectoryName(GetType(StandIn).Assembly.Location))
@@ -130,13 +125,9 @@ Public Class StandIn
         Do Until line Is Nothing OrElse line = "ready"
             line = process.StandardOutput.ReadLine
         Loop
+        ' What it prints later is read and let go, so that it never waits on a full pipe.
         Dim drain As New Thread(Sub()
-                                    Do
-                                        line = process.StandardOutput.ReadLine
-                                        If line Is Nothing Then Exit Do
-                                        SyncLock Output
-                                            Output.Add(line)
-                                        End SyncLock
+                                    Do Until process.StandardOutput.ReadLine Is Nothing
                                     Loop
                                 End Sub)
         drain.IsBackground = True
