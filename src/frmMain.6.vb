@@ -362,7 +362,7 @@ Partial Public Class frmMain
             Next
         ElseIf TypeOf (Data.mduUSB) Is NetworkModuleBase Then
             pnlUdpcRems(0).Visible = True
-            For i = 0 To 3
+            For i = 1 To 3
                 pnlUdpcRems(i).Visible = False
             Next
         End If

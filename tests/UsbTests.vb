@@ -45,6 +45,15 @@ Public Class UsbTests
                            Assert.True(form.Data.mduUSB.ReadModuleConfig)
                            Ui.Invoke(form, "RefreshControl")
                            Assert.Equal({"USB-V1." & (i - 1), "127.0.0." & (i + 1), "115200", "64"}, {form.txtName.Text, form.IpAddressBox.Text, form.cmbBaudRate.Text, form.nudPakLen.Text})
+                           If i = 1 Then
+                               ' Connected as Connect shows it, a V1.0 module in UDP mode shows its one destination row on the Operation Mode tab.
+                               form.tsbSelCon.SelectedIndex = 0
+                               form.DisplayConON(True)
+                               form.tbcCfg.SelectedTab = form.tbpOptMode
+                               Assert.Equal({"True", "True", CStr(CallByName(form.Data.mduUSB, "DesIPLow", CallType.Get))}, {CStr(form.tbpUDP.Visible), CStr(form.pnlUdpcRem1.Visible), form.ipdUdpDes1.Text})
+                               form.DisplayConON(False)
+                               form.tsbSelCon.SelectedIndex = 1
+                           End If
                            form.txtName.Text = "Written-" & i
                            form.cmbParity.SelectedIndex = 2
                            Ui.Invoke(form, "tsbUsbWr_Click", Nothing, EventArgs.Empty)
