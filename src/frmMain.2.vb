@@ -320,7 +320,7 @@ Partial Public Class frmMain
         Try
             ' Only SocketException is caught. A non-numeric port makes Integer.Parse throw to the
             ' caller.
-            Dim addr As System.Net.IPAddress = System.Net.Dns.GetHostEntry("localhost").AddressList(0)
+            Dim addr As System.Net.IPAddress = System.Net.IPAddress.Loopback
             Dim EPhost As New System.Net.IPEndPoint(addr, Integer.Parse(PortNumber)) 'Bind to the port. If it fails, evaluate the reason. 
             TheSocket.Bind(EPhost)
             ErrMsg = "True"

@@ -535,6 +535,7 @@ Partial Public Class frmMain
         Catch ex As Exception
             MessageBox.Show("Error! Func OpenUSBPort : " & ex.Message, "Error! - " & ProgramName, MessageBoxButtons.OK)
             ShowTssl("Error! Function OpenPort." & ex.Message)
+            If SerialPort1.IsOpen Then SerialPort1.Close()
             Return False
         End Try
 
