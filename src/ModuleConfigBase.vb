@@ -20,13 +20,14 @@ Public MustInherit Class ModuleConfigBase
         m_DesIPUp = New Byte() {0, 0, 0, 0}
         m_MacAddress = New Byte() {0, 0, 0, 0, 0, 0}
         ' Builds four channels of each kind, indexed 0 to 3. Field initializers have already run
-        ' at this point, so each channel is given the enable value 1. The enable setters below
-        ' only update the field.
+        ' at this point, so each channel is given the enable value 1, in a mask of its own: the
+        ' enable fields here hold counts, which the channels' bits must not change. The enable
+        ' setters below only update the field.
         For i As Byte = 0 To 3
-            m_TcpClients.Add(New clsTcpClient(i, m_TcpClientsEnable))
+            m_TcpClients.Add(New clsTcpClient(i, New Byte() {m_TcpClientsEnable}))
         Next
         For i As Byte = 0 To 3
-            m_TcpServers.Add(New clsTcpServer(i, m_TcpServersEnable))
+            m_TcpServers.Add(New clsTcpServer(i, New Byte() {m_TcpServersEnable}))
         Next
         For i As Byte = 0 To 3
             m_UdpModes.Add(New clsUdp(i, m_UdpEnable))
@@ -224,26 +225,26 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    ' Octets are stored as they are read, so a non-numeric part stops the loop
-                    ' after the earlier octets are already written. For example, "10.x.1.1"
-                    ' changes only the first octet.
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        ' An octet outside 0..255 is skipped without any message, and the old byte
-                        ' at that position stays.
-                        If j >= 0 And j <= 255 Then m_DesIPUp(i) = j
+                    ' Octets are stored only once all four are read, so a non-numeric part or
+                    ' an octet outside 0..255 stops the loop with nothing changed. For example,
+                    ' "10.x.1.1" and "10.300.1.1" leave the address as it was.
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_DesIPUp, 4)
             End If
         End Set
     End Property
@@ -266,21 +267,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_DesIPLow(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_DesIPLow, 4)
             End If
         End Set
     End Property
@@ -334,21 +337,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_IPAddress(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_IPAddress, 4)
             End If
         End Set
     End Property
@@ -374,24 +379,26 @@ Public MustInherit Class ModuleConfigBase
             Return Func.BytToHex(m_MacAddress(0)) & ":" & Func.BytToHex(m_MacAddress(1)) & ":" & Func.BytToHex(m_MacAddress(2)) & ":" & Func.BytToHex(m_MacAddress(3)) & ":" & Func.BytToHex(m_MacAddress(4)) & ":" & Func.BytToHex(m_MacAddress(5))
         End Get
         Set(ByVal value As String)
-            ' Splits on ":" and accepts up to six parts. Fewer parts overwrite only the leading
-            ' bytes. A non-numeric part stops after the earlier bytes are stored, as in IPAddress.
+            ' Splits on ":" and takes exactly six hex parts, as the getter gives them. A part
+            ' that isn't hex from 00 to FF stops with nothing stored, as in IPAddress.
             Dim strAry() As String = value.Split(":")
-            If strAry.Length > 6 Then
+            If strAry.Length <> 6 Then
                 MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(5) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_MacAddress(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, Globalization.NumberStyles.HexNumber, Nothing, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_MacAddress, 6)
             End If
         End Set
     End Property
@@ -531,21 +538,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_DefaultGateway(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_DefaultGateway, 4)
             End If
         End Set
     End Property
@@ -568,21 +577,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property SecondaryDNSServer : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_SecondaryDNSServer(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property SecondaryDNSServer : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_SecondaryDNSServer, 4)
             End If
         End Set
     End Property
@@ -605,21 +616,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property PrimaryDNSServer : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_PrimaryDNSServer(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property PrimaryDNSServer : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_PrimaryDNSServer, 4)
             End If
         End Set
     End Property
@@ -642,21 +655,23 @@ Public MustInherit Class ModuleConfigBase
         End Get
         Set(ByVal value As String)
             Dim strAry() As String = value.Split(".")
-            If strAry.Length > 4 Then
+            If strAry.Length <> 4 Then
                 MessageBox.Show("Error! Property Netmask : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Exit Property
             Else
                 Dim i = 0
+                Dim bytNew(3) As Byte
                 For Each st In strAry
-                    If IsNumeric(st) Then
-                        Dim j As Integer = Integer.Parse(st)
-                        If j >= 0 And j <= 255 Then m_Netmask(i) = j
+                    Dim j As Integer
+                    If Integer.TryParse(st, j) AndAlso j >= 0 And j <= 255 Then
+                        bytNew(i) = j
                     Else
                         MessageBox.Show("Error! Property Netmask : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                         Exit Property
                     End If
                     i += 1
                 Next
+                Array.Copy(bytNew, m_Netmask, 4)
             End If
         End Set
     End Property

@@ -144,14 +144,14 @@ Public MustInherit Class ModuleDevice
         End Get
     End Property
 
-    Private m_TcpClientsEnable As Byte = 1
+    Private m_TcpClientsEnable As Byte() = {1}
     Public Property TcpClientsEnable() As Byte
         Get
-            Return m_TcpClientsEnable
+            Return m_TcpClientsEnable(0)
         End Get
 
         Set(ByVal value As Byte)
-            m_TcpClientsEnable = value
+            m_TcpClientsEnable(0) = value
         End Set
     End Property
 
@@ -186,14 +186,14 @@ Public MustInherit Class ModuleDevice
         End Get
     End Property
 
-    Private m_TcpServersEnable As Byte = 1
+    Private m_TcpServersEnable As Byte() = {1}
     Public Property TcpServersEnable() As Byte
         Get
-            Return m_TcpServersEnable
+            Return m_TcpServersEnable(0)
         End Get
 
         Set(ByVal value As Byte)
-            m_TcpServersEnable = value
+            m_TcpServersEnable(0) = value
         End Set
     End Property
 
@@ -321,25 +321,21 @@ Public MustInherit Class ModuleDevice
 
             splitIPAdd = value.Split(New Char() {"."c})
 
-            ' Dotted-string rule shared by every address setter: more than four parts is rejected
-            ' with nothing changed. Fewer than four only overwrites the leading bytes, so
-            ' "192.168" sets the first two and leaves the last two as they were.
-            If (splitIPAdd.Length > 4) Then
+            ' Dotted-string rule shared by every address setter: anything but four parts is
+            ' rejected with nothing changed, so "192.168" leaves the address as it was.
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                ' A non-numeric part stops the loop, but bytes from earlier parts are already
-                ' written. For example, "10.0.x.1" stores 10 and 0 and keeps the old last two
-                ' bytes.
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_DesIPUp(index) = tempPart
-                    End If
+                ' A part that isn't a number from 0 to 255 stops the loop before any byte is
+                ' stored. For example, "10.0.x.1" and "10.0.300.1" keep the old address.
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -347,6 +343,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_DesIPUp, 4)
         End Set
     End Property
 
@@ -378,23 +375,20 @@ Public MustInherit Class ModuleDevice
             Dim index, tempPart As Integer
 
 
-            ' Same parsing rules as DesIPUp: at most four parts, partial writes on a bad part, and
-            ' out-of-range parts skipped.
+            ' Same parsing rules as DesIPUp: four parts, stored all together or not at all.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_DesIPLow(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -402,6 +396,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_DesIPLow, 4)
         End Set
     End Property
 
@@ -436,19 +431,17 @@ Public MustInherit Class ModuleDevice
             ' Same parsing rules as DesIPUp.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property SourceIPLow : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_SourceIPLow(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property SourceIPLow : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -456,6 +449,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_SourceIPLow, 4)
         End Set
     End Property
 
@@ -490,19 +484,17 @@ Public MustInherit Class ModuleDevice
             ' Same parsing rules as DesIPUp.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property SourceIPUp : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_SourceIPUp(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property SourceIPUp : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -510,6 +502,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_SourceIPUp, 4)
         End Set
     End Property
 
@@ -567,19 +560,17 @@ Public MustInherit Class ModuleDevice
             ' handed to IPAddressBytArr earlier is changed too.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_IPAddress(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -587,6 +578,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_IPAddress, 4)
         End Set
     End Property
 
@@ -620,23 +612,21 @@ Public MustInherit Class ModuleDevice
             Dim index, tempPart As Integer
 
 
-            ' Split on colons. More than six parts is rejected, earlier parts stay written when a
-            ' later part fails IsNumeric, and out-of-range parts are skipped.
+            ' Split on colons into six hex parts, as the getter gives them. Anything else is
+            ' rejected with nothing stored.
             splitMacAdd = value.Split(New Char() {":"c})
 
-            If (splitMacAdd.Length > 6) Then
+            If (splitMacAdd.Length <> 6) Then
                 MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newMacAdd(5) As Byte
             For Each splitMacPart In splitMacAdd
 
-                If (IsNumeric(splitMacPart)) Then
-                    tempPart = Integer.Parse(splitMacPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_MacAddress(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitMacPart, NumberStyles.HexNumber, Nothing, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newMacAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -644,6 +634,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newMacAdd, m_MacAddress, 6)
         End Set
     End Property
 
@@ -778,19 +769,17 @@ Public MustInherit Class ModuleDevice
             ' Same parsing rules as DesIPUp.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_DefaultGateway(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -798,6 +787,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_DefaultGateway, 4)
         End Set
     End Property
 
@@ -830,19 +820,17 @@ Public MustInherit Class ModuleDevice
             ' Same parsing rules as DesIPUp.
             splitIPAdd = value.Split(New Char() {"."c})
 
-            If (splitIPAdd.Length > 4) Then
+            If (splitIPAdd.Length <> 4) Then
                 MessageBox.Show("Error! Property Netmask : Set value Incorrect(Dimension incorrect).", Me.strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             index = 0
+            Dim newIPAdd(3) As Byte
             For Each splitIPPart In splitIPAdd
 
-                If (IsNumeric(splitIPPart)) Then
-                    tempPart = Integer.Parse(splitIPPart)
-                    If (tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
-                        m_Netmask(index) = tempPart
-                    End If
+                If (Integer.TryParse(splitIPPart, tempPart) AndAlso tempPart >= Byte.MinValue And tempPart <= Byte.MaxValue) Then
+                    newIPAdd(index) = tempPart
                 Else
                     MessageBox.Show("Error! Property Netmask : Set value Incorrect(Input isn't Numeric).", Me.strErrTitle, MessageBoxButtons.OK)
                     Return
@@ -850,6 +838,7 @@ Public MustInherit Class ModuleDevice
 
                 index += 1
             Next
+            Array.Copy(newIPAdd, m_Netmask, 4)
         End Set
     End Property
 
@@ -870,8 +859,8 @@ Public MustInherit Class ModuleDevice
 #Region "CONSTRUCTOR"
 
     ''' <summary>
-    ''' Field initializers have run before this body, so each slot is built with index 0 to 7 and
-    ''' the enable value 1.
+    ''' Field initializers have run before this body, so each slot is built with its index and the
+    ''' module's enable mask, which starts at 1 and which the slots share with the module.
     ''' </summary>
     Public Sub New()
         Dim index As Byte

@@ -32,10 +32,10 @@ Public MustInherit Class NetworkModuleBase
     Public MustOverride ReadOnly Property strErrTitle() As String
     Public Shared ReadOnly s_MinDate As DateTime
     Protected m_TcpClients As New List(Of clsTcpClient) 'TcpClients
-    Private m_TcpClientsEnable As Byte = 1 'm_TcpClients(0).Enable
+    Private m_TcpClientsEnable As Byte() = {1} 'm_TcpClients(0).Enable
     'Tcp servers
     Protected m_TcpServers As New List(Of clsTcpServer) 'TcpServers
-    Private m_TcpServersEnable As Byte = 1 'TcpServers[0].Enable = 1
+    Private m_TcpServersEnable As Byte() = {1} 'TcpServers[0].Enable = 1
 
     ''' <summary>
     ''' Counts the client entries whose Enable is set, walking the whole list on every read.
@@ -57,15 +57,15 @@ Public MustInherit Class NetworkModuleBase
         End Get
     End Property
     ''' <summary>
-    ''' Setting this only changes the stored byte; the entry created in the constructor already
-    ''' received its value when it was built.
+    ''' The entry created in the constructor shares this byte, so setting it changes what the entry's
+    ''' Enable reads, and the entry's Enable setter changes it.
     ''' </summary>
     Public Property TcpClientsEnable() As Byte
         Get
-            Return m_TcpClientsEnable
+            Return m_TcpClientsEnable(0)
         End Get
         Set(ByVal Value As Byte)
-            m_TcpClientsEnable = Value
+            m_TcpClientsEnable(0) = Value
         End Set
     End Property
     ''' <summary>
@@ -89,10 +89,10 @@ Public MustInherit Class NetworkModuleBase
     End Property
     Public Property TcpServersEnable() As Byte
         Get
-            Return m_TcpServersEnable
+            Return m_TcpServersEnable(0)
         End Get
         Set(ByVal Value As Byte)
-            m_TcpServersEnable = Value
+            m_TcpServersEnable(0) = Value
         End Set
     End Property
 
@@ -209,32 +209,30 @@ Public MustInherit Class NetworkModuleBase
                  m_DesIPUp(2).ToString + "." + m_DesIPUp(3).ToString
         End Get
         Set(ByVal Value As String)
-            ' Splits on dots and writes the parts into the existing array in order, so "10.1"
-            ' changes only the first two octets and leaves the last two as they were.
+            ' Splits on dots and, once all four parts are read, writes them into the existing
+            ' array in order.
             Dim Result As String() = Value.Split(CChar("."))
-            ' More than four parts is refused before any octet is written, so "1.2.3.4.5" leaves
-            ' the address untouched.
-            If Result.Length > 4 Then
+            ' Any other number of parts is refused before any octet is written, so "1.2.3.4.5"
+            ' and "10.1" leave the address untouched.
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                ' A non-numeric part stops the loop with a message, but octets written before it
-                ' stay changed: "10.x.3.4" sets only the first octet to 10 and keeps the other
-                ' three. An empty string splits into one empty part and is refused here.
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_DesIPUp(i) = CByte(j)
-                    End If
+                ' A part that isn't a number from 0 to 255 stops the loop with a message before
+                ' any octet is written: "10.x.3.4" and "10.300.3.4" keep the old address.
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property DesIPUp : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_DesIPUp, 4)
         End Set
     End Property
 
@@ -252,8 +250,7 @@ Public MustInherit Class NetworkModuleBase
         End Set
     End Property
     ''' <summary>
-    ''' Same parsing rules as DesIPUp: up to four dotted parts written in order, bad octets skipped,
-    ''' earlier octets kept on a non-numeric part.
+    ''' Same parsing rules as DesIPUp: four dotted parts, written all together or not at all.
     ''' </summary>
     Public Property DesIPLow() As String
         Get
@@ -262,24 +259,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_DesIPLow(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property DesIPLow : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_DesIPLow, 4)
         End Set
     End Property
 
@@ -306,24 +302,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property SourceIPLow : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_SourceIPLow(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property SourceIPLow : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_SourceIPLow, 4)
         End Set
     End Property
 
@@ -350,24 +345,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property SourceIPUp : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_SourceIPUp(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property SourceIPUp : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_SourceIPUp, 4)
         End Set
     End Property
 
@@ -415,8 +409,7 @@ Public MustInherit Class NetworkModuleBase
         End Set
     End Property
     ''' <summary>
-    ''' Same parsing rules as DesIPUp: "192.168" changes only the first two octets of the current
-    ''' address.
+    ''' Same parsing rules as DesIPUp: "192.168" is refused and the current address kept.
     ''' </summary>
     Public Property IPAddress() As String
         Get
@@ -425,24 +418,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_IPAddress(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property IPAddress : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_IPAddress, 4)
         End Set
     End Property
 
@@ -463,8 +455,8 @@ Public MustInherit Class NetworkModuleBase
     End Property
     ''' <summary>
     ''' The getter joins six bytes, each formatted by Func.BytToHex, with colons. The setter splits
-    ''' on colons and accepts up to six parts, with the same partial-update rules as the dotted
-    ''' address setters.
+    ''' on colons and takes exactly six hex parts, as the getter gives them, written all together
+    ''' or not at all like the dotted address setters.
     ''' </summary>
     Public Property MacAddress() As String
         Get
@@ -474,25 +466,24 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar(":"))
-            ' More than six parts is refused before any byte is written.
-            If Result.Length > 6 Then
+            ' Any other number of parts is refused before any byte is written.
+            If Result.Length <> 6 Then
                 MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim ParsedMac(5) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_MacAddress(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, Globalization.NumberStyles.HexNumber, Nothing, j) AndAlso (j >= 0 And j <= 255) Then
+                    ParsedMac(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property MacAddress : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(ParsedMac, m_MacAddress, 6)
         End Set
     End Property
 
@@ -621,24 +612,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_DefaultGateway(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property DefaultGateway : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_DefaultGateway, 4)
         End Set
     End Property
 
@@ -665,24 +655,23 @@ Public MustInherit Class NetworkModuleBase
         End Get
         Set(ByVal Value As String)
             Dim Result As String() = Value.Split(CChar("."))
-            If Result.Length > 4 Then
+            If Result.Length <> 4 Then
                 MessageBox.Show("Error! Property Netmask : Set value Incorrect(Dimension incorrect).", strErrTitle, MessageBoxButtons.OK)
                 Return
             End If
 
             Dim i As Int32 = 0, j As Int32
+            Dim Parsed(3) As Byte
             For Each item As String In Result
-                If IsNumeric(item) Then
-                    j = Int32.Parse(item)
-                    If (j >= 0 And j <= 255) Then
-                        m_Netmask(i) = CByte(j)
-                    End If
+                If Int32.TryParse(item, j) AndAlso (j >= 0 And j <= 255) Then
+                    Parsed(i) = CByte(j)
                 Else
                     MessageBox.Show("Error! Property Netmask : Set value Incorrect(Input isn't Numeric).", strErrTitle, MessageBoxButtons.OK)
                     Return
                 End If
                 i += 1
             Next
+            Array.Copy(Parsed, m_Netmask, 4)
         End Set
     End Property
 

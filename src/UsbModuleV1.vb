@@ -30,10 +30,10 @@ Public Class UsbModuleV1
     ''' </summary>
     Public Function GetDataWrite(ByVal block As Byte) As Byte()
         Dim result As Byte() = Nothing
-        ' New Byte(n) has upper index n, so the buffer holds SizeBlock(block) + 1 bytes, e.g. 30
-        ' for block 1 with offsets 0 to 28 filled. The whole buffer is sent, so the packet length
+        ' New Byte(n) has upper index n, so the buffer holds SizeBlock(block) bytes, e.g. 29 for
+        ' block 1 with offsets 0 to 28 filled. The whole buffer is sent, so the packet length
         ' follows from it.
-        result = New Byte(SizeBlock(block)) {}
+        result = New Byte(SizeBlock(block) - 1) {}
 
         Select Case block
             Case 1
@@ -98,7 +98,7 @@ Public Class UsbModuleV1
             Case 7
                 Array.ConstrainedCopy(Me.MacAddressBytArr, 0, result, 0, 6)
 
-            ' Block 0 reaches here with a 1-byte buffer that is still returned; a block above 7
+            ' Block 0 reaches here with an empty buffer that is still returned; a block above 7
             ' throws on SizeBlock before the Select.
             Case Else
                 MessageBox.Show("Warning! Func GetDataWrite : Block" & block.ToString & "incorrect.", "Warning! - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -274,7 +274,7 @@ Public Class UsbModuleV1
         ' Block 6 is written whole, so ModuleName and ModuleVer come from the values cached on
         ' this object. They should hold what the module has, e.g. after ReadModuleConfig, or the
         ' write replaces them.
-        bytData = New Byte(Me.SizeBlock(Block)) {}
+        bytData = New Byte(Me.SizeBlock(Block) - 1) {}
 
         With Me
             Array.ConstrainedCopy(GetBytes(.ModuleName, 16), 0, bytData, 0, 16)

@@ -14,12 +14,12 @@ Public Class clsTcpClient
   Private m_RemoteIP As Byte() = {0, 0, 0, 0} 'RemoteIP, Retension
   Private m_RemotePort As UInt16 = 1  '1,Port Id (1 ~ 65535)
   Private m_AliveTMout As UInt16 = 1  '(1 ~ 65535) , Retension ? , 18 Status
-  Private m_TcpClientsEnable As Byte 'IF Enable Then Set Byte Bit Order as 1 ('reference to TCP Client Set/Reset
+  Private m_TcpClientsEnable As Byte() 'IF Enable Then Set Byte Bit Order as 1 ('reference to TCP Client Set/Reset
   Private m_RemoteHostName As String 'RemoteHost, Retension
 
 #End Region
 
-    Public Sub New(ByVal Order As Byte, ByRef TcpClientsEnable As Byte)  'ByRef of [m_TcpClientsEnable]:mean Reference
+    Public Sub New(ByVal Order As Byte, ByVal TcpClientsEnable As Byte())  'One-byte array of [m_TcpClientsEnable]: the owner's mask itself, shared
 
     MyBase.new()
     m_Order = Order
@@ -90,8 +90,8 @@ Public Class clsTcpClient
     End Get
     Set(ByVal Value As String)  '192.168.0.1
       Dim strArr() As String = Value.Split(".")
-      ' More than four dot-separated parts rejects the whole value before any byte is written.
-      If strArr.Length > 4 Then
+      ' Any other number of dot-separated parts rejects the whole value before any byte is written.
+      If strArr.Length <> 4 Then
         MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Dimension incorrect).", _
                 strErrTitle, MessageBoxButtons.OK)
         Exit Property
@@ -99,11 +99,12 @@ Public Class clsTcpClient
       Dim s As String
       Dim n As Integer
       Dim i As Integer = 0
+      Dim bytNew(3) As Byte
       For Each s In strArr
-        ' A non-numeric part shows a message and ends the set.
-        If IsNumeric(s) Then
-          n = Integer.Parse(s)
-          If n >= 0 And n <= 255 Then m_RemoteIP(i) = CType(n, Byte)
+        ' A part that isn't a number from 0 to 255 shows a message and ends the set with nothing
+        ' stored.
+        If Integer.TryParse(s, n) AndAlso n >= 0 And n <= 255 Then
+          bytNew(i) = CType(n, Byte)
         Else
           MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Input isn't Numeric).", _
                   strErrTitle, MessageBoxButtons.OK)
@@ -111,6 +112,7 @@ Public Class clsTcpClient
         End If
         i += 1
       Next
+      Array.Copy(bytNew, m_RemoteIP, 4)
     End Set
   End Property
   Public Property RemotePort() As UInt16
@@ -133,7 +135,7 @@ Public Class clsTcpClient
   ''' </summary>
   Public Property Enable() As Boolean
     Get
-      If CType(CType(m_TcpClientsEnable, Int64) And CType(Math.Pow(2, Order), Int64), Int64) = Math.Pow(2, Order) Then
+      If CType(CType(m_TcpClientsEnable(0), Int64) And CType(Math.Pow(2, Order), Int64), Int64) = Math.Pow(2, Order) Then
         Return True
       Else
         Return False
@@ -142,11 +144,11 @@ Public Class clsTcpClient
     Set(ByVal Value As Boolean)
       If Value = True Then
         ' ORs in 2^Order, e.g. mask 1 with Order 2 becomes 5.
-        m_TcpClientsEnable = CType(CType(m_TcpClientsEnable, Int64) Or CType(Math.Pow(2, Order), Int64), Byte)
+        m_TcpClientsEnable(0) = CType(CType(m_TcpClientsEnable(0), Int64) Or CType(Math.Pow(2, Order), Int64), Byte)
       ElseIf Value = False Then
         ' ANDs with the complement of 2^Order, e.g. mask 7 with Order 1 becomes 5, so other
         ' clients' bits stay.
-        m_TcpClientsEnable = CType(CType(m_TcpClientsEnable, Int64) And (Not CType(Math.Pow(2, Order), Int64)), Byte)
+        m_TcpClientsEnable(0) = CType(CType(m_TcpClientsEnable(0), Int64) And (Not CType(Math.Pow(2, Order), Int64)), Byte)
       End If
     End Set
   End Property

@@ -12,11 +12,11 @@ Public Class clsTcpServer
   Private m_BaseName As String = "TcpServer" 'Reserve
   Private m_ListenPort As UInt16 = 1  '1,Port Id (1 ~ 65535)
   Private m_AliveTMout As UInt16 = 1  '(1 ~ 65535) , Retension ? , 18 Status
-  Private m_TcpServersEnable As Byte 'IF Enable Then Set Byte Bit Order as 1
+  Private m_TcpServersEnable As Byte() 'IF Enable Then Set Byte Bit Order as 1
 
 #End Region
 
-  Public Sub New(ByVal Order As Byte, ByRef TcpServersEnable As Byte)  'ByRef of [m_TcpServersEnable]:mean Reference
+  Public Sub New(ByVal Order As Byte, ByVal TcpServersEnable As Byte())  'One-byte array of [m_TcpServersEnable]: the owner's mask itself, shared
     MyBase.new()
 
     m_Order = Order
@@ -67,7 +67,7 @@ Public Class clsTcpServer
   Public Property Enable() As Boolean
     Get
       ' True only when bit Order is set, e.g. mask 2 with Order 1.
-      If CType(CType(m_TcpServersEnable, Int64) And CType(Math.Pow(2, Order), Int64), Int64) = Math.Pow(2, Order) Then
+      If CType(CType(m_TcpServersEnable(0), Int64) And CType(Math.Pow(2, Order), Int64), Int64) = Math.Pow(2, Order) Then
         Return True
       Else
         Return False
@@ -76,9 +76,9 @@ Public Class clsTcpServer
     Set(ByVal Value As Boolean)
       If Value = True Then
         ' ORs in 2^Order, so the other servers' bits stay unchanged.
-        m_TcpServersEnable = CType(CType(m_TcpServersEnable, Int64) Or CType(Math.Pow(2, Order), Int64), Byte)
+        m_TcpServersEnable(0) = CType(CType(m_TcpServersEnable(0), Int64) Or CType(Math.Pow(2, Order), Int64), Byte)
       ElseIf Value = False Then
-        m_TcpServersEnable = CType(CType(m_TcpServersEnable, Int64) And (Not CType(Math.Pow(2, Order), Int64)), Byte)
+        m_TcpServersEnable(0) = CType(CType(m_TcpServersEnable(0), Int64) And (Not CType(Math.Pow(2, Order), Int64)), Byte)
       End If
     End Set
   End Property

@@ -62,8 +62,8 @@ Public Class clsUdp
     End Get
     Set(ByVal Value As String)  '192.168.0.1
       Dim strArr() As String = Value.Split(".")
-      ' More than four dot-separated parts rejects the whole value before any byte is written.
-      If strArr.Length > 4 Then
+      ' Any other number of dot-separated parts rejects the whole value before any byte is written.
+      If strArr.Length <> 4 Then
         MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Dimension incorrect).", _
                 strErrTitle, MessageBoxButtons.OK)
         Exit Property
@@ -71,11 +71,12 @@ Public Class clsUdp
       Dim s As String
       Dim n As Integer
       Dim i As Integer = 0
+      Dim bytNew(3) As Byte
       For Each s In strArr
-        ' A non-numeric part shows a message and ends the set.
-        If IsNumeric(s) Then
-          n = Integer.Parse(s)
-          If n >= 0 And n <= 255 Then m_RemoteIP(i) = CType(n, Byte)
+        ' A part that isn't a number from 0 to 255 shows a message and ends the set with nothing
+        ' stored.
+        If Integer.TryParse(s, n) AndAlso n >= 0 And n <= 255 Then
+          bytNew(i) = CType(n, Byte)
         Else
           MessageBox.Show("Error! Property RemoteIP : Set value Incorrect(Input isn't Numeric).", _
                   strErrTitle, MessageBoxButtons.OK)
@@ -83,6 +84,7 @@ Public Class clsUdp
         End If
         i += 1
       Next
+      Array.Copy(bytNew, m_RemoteIP, 4)
     End Set
   End Property
   Public Property RemotePort() As UInt16

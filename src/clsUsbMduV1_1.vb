@@ -697,12 +697,16 @@ Public Class clsUsbMduV1_1
     End Function
 
     ''' <summary>
-    ''' The address array is sent as the payload unchanged, so its length sets the packet length.
+    ''' The six address bytes go in a SizeBlock + 1 payload, with the zero byte before the footer
+    ''' that every write carries.
     ''' </summary>
     Public Function WriteMacAddress(ByVal NewMacAddress() As Byte) As Boolean Implements IUsbMduable.WriteMacAddress
         Dim iBlock As Integer = 6
+        Dim bytData() As Byte = Nothing
+        ReDim bytData(Me.SizeBlock(iBlock))
+        Array.ConstrainedCopy(NewMacAddress, 0, bytData, 0, 6)
 
-        Dim bytRecv() As Byte = Me.SendCommand(IUsbMduable.enmPID.Write, CType(iBlock, Byte), NewMacAddress)
+        Dim bytRecv() As Byte = Me.SendCommand(IUsbMduable.enmPID.Write, CType(iBlock, Byte), bytData)
 
         If IsNothing(bytRecv) = True Then
             Return False

@@ -251,7 +251,7 @@ Public Class clsUsbMduV1_2
                     frmMain.timeOutFlag = False
                     frmMain.tmrTmOut.Enabled = True
                 ElseIf intTmOut = 0 Then
-                    frmMain.timeOutFlag = True ' set for not matter
+                    frmMain.timeOutFlag = False ' no timer: wait until the reply ends
                     frmMain.tmrTmOut.Enabled = False
                 Else
                     frmMain.tmrTmOut.Interval = intTmOut
@@ -260,8 +260,8 @@ Public Class clsUsbMduV1_2
                 End If
 
                 ' The timer is switched off whenever data arrives and back on while reads are
-                ' empty. The timeout therefore measures silence since the last chunk, not total
-                ' time.
+                ' empty, except with intTmOut 0, where it stays off. The timeout therefore measures
+                ' silence since the last chunk, not total time.
                 While Not frmMain.timeOutFlag ' waiting for Time out  ..
                     ' if TimeOut = 0. Not Receive nor Timeout, but wait 
 
@@ -269,7 +269,7 @@ Public Class clsUsbMduV1_2
                     strInLine = strInLine & strReceive
 
                     If strReceive = "" Then
-                        frmMain.tmrTmOut.Enabled = True
+                        frmMain.tmrTmOut.Enabled = (intTmOut <> 0)
                     Else
                         frmMain.tmrTmOut.Enabled = False
                     End If

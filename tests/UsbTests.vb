@@ -56,12 +56,17 @@ Public Class UsbTests
                            End If
                            form.txtName.Text = "Written-" & i
                            form.cmbParity.SelectedIndex = 2
+                           form.ConnectModeCombo.SelectedIndex = 1
+                           form.TcpClientCountCombo.SelectedIndex = 2
+                           form.cmbTcpServerNum.SelectedIndex = 2
                            Ui.Invoke(form, "tsbUsbWr_Click", Nothing, EventArgs.Empty)
                            Assert.Equal({"Are you sure to write Module ?", "Successfully. Write Module."}, Ui.Boxes)
                            Assert.True(form.SerialPort1.IsOpen)
+                           ' A V1.1 module keeps the clients' and servers' enable bits in the masks it sends.
+                           If i = 2 Then Assert.Equal({7, 7}, {CInt(CallByName(form.Data.mduUSB, "TcpClientsEnable", CallType.Get)) And 15, CInt(CallByName(form.Data.mduUSB, "TcpServersEnable", CallType.Get)) And 15})
                            form.Data.mduUSB = NewOfSameKind(form.Data.mduUSB)
                            Ui.Invoke(form, "tsbUsbRd_Click", Nothing, EventArgs.Empty)
-                           Assert.Equal({"Written-" & i, "Even"}, {form.txtName.Text, form.cmbParity.Text})
+                           Assert.Equal({"Written-" & i, "Even", "TCP (Client)", If(i = 1, "1", "3")}, {form.txtName.Text, form.cmbParity.Text, form.ConnectModeCombo.Text, form.TcpClientCountCombo.Text})
                            form.SerialPort1.Close()
                            Ui.Boxes.Clear()
                        Next
@@ -80,6 +85,8 @@ Public Class UsbTests
                            CallByName(mdu, "Name", CallType.Let, "Custom")
                            Assert.True(mdu.WriteAllData AndAlso mdu.WriteMacAddress(New Byte() {2, 4, 6, 8, 10, CByte(i)}) AndAlso mdu.WriteSerialNumber("88" & i))
                            Assert.True(mdu.LoadDefault AndAlso mdu.SaveConfig AndAlso mdu.ResetSystem)
+                           ' A V1.2 command with timeout 0 waits for its reply.
+                           If i = 3 Then Assert.Equal("OK", CallByName(mdu, "SendCommand", CallType.Method, "", "SVCR", 0))
                            mdu = NewOfSameKind(mdu)
                            Assert.True(mdu.ReadModuleConfig)
                            Assert.Equal({"USB-V1." & (i - 1), "02:04:06:08:0A:0" & i, "88" & i}, {CallByName(mdu, "Name", CallType.Get), CallByName(mdu, "MacAddress", CallType.Get), CallByName(mdu, "SerialNumber", CallType.Get)})
@@ -88,6 +95,31 @@ Public Class UsbTests
                        Assert.Empty(Ui.Boxes)
                    End Sub)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnAddressIsStoredWholeOrRefusedWithAMessage()
+        Ui.Run(Sub()
+                   Ui.MainForm()
+                   Dim v12 As New clsUsbMduV1_2
+                   Dim wrong() As String = {"10.9.9.300", "10.9.x.1", "10.9.9", "10.9.9.99999999999"}
+                   For Each mdu As Object In {New UsbModuleV1, New clsUsbMduV1_1, v12}
+                       mdu.IPAddress = "10.1.2.3"
+                       mdu.MacAddress = "0A:1B:10:00:FF:3C"
+                       For Each text As String In wrong
+                           mdu.IPAddress = text
+                       Next
+                       Assert.Equal({"10.1.2.3", "0A:1B:10:00:FF:3C"}, {mdu.IPAddress, mdu.MacAddress})
+                   Next
+                   For Each channel As Object In {v12.TcpClients(0), v12.UdpModes(0)}
+                       channel.RemoteIP = "10.1.2.3"
+                       For Each text As String In wrong
+                           channel.RemoteIP = text
+                       Next
+                       Assert.Equal("10.1.2.3", channel.RemoteIP)
+                   Next
+                   Assert.Equal(5 * wrong.Length, Ui.Boxes.Count)
+               End Sub)
     End Sub
 
     <Fact>

@@ -182,7 +182,8 @@ Public Class StandInModule
 
 #Region "USB"
     ''' <summary>
-    ''' A serial frame. V1.0 and V1.1: &amp;H23, PID, block, size, data, &amp;HD; V1.2: text
+    ''' A serial frame. V1.0 and V1.1: &amp;H23, PID, block, size, data, &amp;HD, where a V1.1 write
+    ''' has one byte more before &amp;HD; V1.2: text
     ''' "#FF" + command + CR, answered after "REG>" (or the command and "&gt;") and closed by CR.
     ''' </summary>
     Public Function AnswerSerial(ByVal frame() As Byte) As Byte()
@@ -204,7 +205,7 @@ Public Class StandInModule
             Return New Byte() {&H23, &H95, CByte(block), CByte(size)}.Concat(Image.Skip(offset).Take(size)).Concat({13}).ToArray
         ElseIf pid = &H92 Then
             Dim dataLength As Integer = frame.Length - 5
-            If dataLength <> size AndAlso dataLength <> size + 1 Then Return {&H23, &H94, CByte(block), CByte(size), 13}
+            If dataLength <> size + If(Layout = "V1.1", 1, 0) Then Return {&H23, &H94, CByte(block), CByte(size), 13}
             Array.Copy(frame, 4, Image, offset, size)
             Return {&H23, &H93, CByte(block), CByte(size), 13}
         End If
