@@ -8,7 +8,7 @@ Imports System.Reflection
 ''' Lớp Module mạng Lan
 ''' </summary>
 Public Class LanModule
-    Inherits NetworkModuleBase
+    Inherits ModuleBaseV1_0
     Implements ILanMduable
 
     Dim m_isReadFinish As Boolean = False

@@ -7,7 +7,7 @@ Imports System.Net.Sockets
 ''' a 400-byte image over UDP broadcast.
 ''' </summary>
 Public Class LanModule2
-    Inherits ModuleConfigBase
+    Inherits ModuleBaseV1_2
     Implements ILanMduable
     Private m_isReadFinish As Boolean = False
     Private m_Order As Byte

@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On
 
 Public Class LanModuleV11
-    Inherits ModuleDevice
+    Inherits ModuleBaseV1_1
     Implements ILanMduable
 
     Dim m_isReadFinish As Boolean = False
@@ -241,8 +241,8 @@ Public Class LanModuleV11
                 .ForceTransmit = Func.ToUInt16(bytIn, 138)
                 .DelimiterHex1 = bytIn(140)
                 .DelimiterHex2 = bytIn(141)
-                .StripChar = CType(bytIn(142), ModuleDevice.enmStripChar)
-                .DelimiterCtrl = CType(bytIn(143), ModuleDevice.enmDelimiterCtrl)
+                .StripChar = CType(bytIn(142), ModuleBaseV1_1.enmStripChar)
+                .DelimiterCtrl = CType(bytIn(143), ModuleBaseV1_1.enmDelimiterCtrl)
 
                 ' Module name and version are only read. GetDataWrite never sets 256 to 279, so
                 ' they travel back unchanged through the stored image.

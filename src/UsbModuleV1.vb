@@ -2,7 +2,7 @@ Imports System
 Imports System.IO.Ports
 
 Public Class UsbModuleV1
-    Inherits NetworkModuleBase
+    Inherits ModuleBaseV1_0
     Implements IUsbMduable
 
 #Region "Variables & Constants"

@@ -1,7 +1,7 @@
 Option Explicit On
 
 Public Class clsUsbMduV1_1
-    Inherits ModuleDevice
+    Inherits ModuleBaseV1_1
     Implements IUsbMduable
 
     ''# clsUsbMduV1_1,clsUsbMduV1_3'''''''''''''''''''
@@ -133,7 +133,7 @@ Public Class clsUsbMduV1_1
                         End With
                     Next
 
-                    bytData(24) = CByte(IIf(.ConnectMode = ModuleDevice.enmConnectMode.TCP_Client, .TcpClientsEnable, .TcpServersEnable))
+                    bytData(24) = CByte(IIf(.ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Client, .TcpClientsEnable, .TcpServersEnable))
                     bytData(25) = CByte(.ConnectMode)
 
                 End With
@@ -233,8 +233,8 @@ Public Class clsUsbMduV1_1
                 Array.ConstrainedCopy(bytRecv, 16, .IPAddressBytArr, 0, 4)
                 Array.ConstrainedCopy(bytRecv, 20, .DefaultGatewayBytArr, 0, 4)
                 Array.ConstrainedCopy(bytRecv, 24, .NetmaskBytArr, 0, 4)
-                .EnableDHCP = CType(bytRecv(28), ModuleDevice.enmEnable)
-                .ConnectAt = CType(bytRecv(29), ModuleDevice.enmConnectAt)
+                .EnableDHCP = CType(bytRecv(28), ModuleBaseV1_1.enmEnable)
+                .ConnectAt = CType(bytRecv(29), ModuleBaseV1_1.enmConnectAt)
 
                 For Each serverItem In m_TcpServers
                     With serverItem
@@ -294,9 +294,9 @@ Public Class clsUsbMduV1_1
                 ' Mode is read before byte 24 because the meaning of byte 24 depends on it. It
                 ' holds the client enable flags in TCP client mode and the server enable flags
                 ' otherwise. GetDataWrite writes byte 24 by the same rule.
-                .ConnectMode = CType(bytRecv(25), ModuleDevice.enmConnectMode)
+                .ConnectMode = CType(bytRecv(25), ModuleBaseV1_1.enmConnectMode)
 
-                If .ConnectMode = ModuleDevice.enmConnectMode.TCP_Client Then
+                If .ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Client Then
                     .TcpClientsEnable = bytRecv(24)
                 Else
                     .TcpServersEnable = bytRecv(24)
@@ -323,8 +323,8 @@ Public Class clsUsbMduV1_1
                 .ForceTransmit = Func.ToUInt16(bytRecv, 10)
                 .DelimiterHex1 = CType(bytRecv(12), Byte)
                 .DelimiterHex2 = CType(bytRecv(13), Byte)
-                .StripChar = CType(bytRecv(14), ModuleDevice.enmStripChar)
-                .DelimiterCtrl = CType(bytRecv(15), ModuleDevice.enmDelimiterCtrl)
+                .StripChar = CType(bytRecv(14), ModuleBaseV1_1.enmStripChar)
+                .DelimiterCtrl = CType(bytRecv(15), ModuleBaseV1_1.enmDelimiterCtrl)
             End With
 
             'block5

@@ -7,7 +7,7 @@ Imports Microsoft.Win32
 ''' </summary>
 ''' <remarks></remarks>
 Public Class clsUsbMduV1_2
-    Inherits ModuleConfigBase
+    Inherits ModuleBaseV1_2
     Implements IUsbMduable
 
 

@@ -7,15 +7,15 @@ Partial Public Class frmConfig
 
       ' Branches are tried in this order. A selection that matches none of the three types, or is
       ' Nothing, leaves every control as it was.
-      If TypeOf mduSelected Is NetworkModuleBase Then 'V1_0
-         Dim mduV10Temp As NetworkModuleBase = CType(mduSelected, NetworkModuleBase)
+      If TypeOf mduSelected Is ModuleBaseV1_0 Then 'V1_0
+         Dim mduV10Temp As ModuleBaseV1_0 = CType(mduSelected, ModuleBaseV1_0)
          With mduV10Temp
 
             'Name, DHCP, IP, Netmask, Gatway, ConnectionMode
             Me.txtName.Text = .Name
 
 
-            If (.EnableDHCP = NetworkModuleBase.enmEnable.Enable) Then
+            If (.EnableDHCP = ModuleBaseV1_0.enmEnable.Enable) Then
                Me.radOnDhcp.Checked = True
                Me.gpbOffDHCP.Enabled = False
                Me.ipdIP.Text = "0.0.0.0"
@@ -32,11 +32,11 @@ Partial Public Class frmConfig
             ' UDP maps to 0, TCP client to 1 and TCP server to 2. Any other mode leaves cmbOpm
             ' unchanged.
             Select Case .ConnectMode
-               Case NetworkModuleBase.enmConnectMode.UDP
+               Case ModuleBaseV1_0.enmConnectMode.UDP
                   Me.cmbOpm.SelectedIndex = 0
-               Case NetworkModuleBase.enmConnectMode.TCP_Client
+               Case ModuleBaseV1_0.enmConnectMode.TCP_Client
                   Me.cmbOpm.SelectedIndex = 1
-               Case NetworkModuleBase.enmConnectMode.TCP_Server
+               Case ModuleBaseV1_0.enmConnectMode.TCP_Server
                   Me.cmbOpm.SelectedIndex = 2
             End Select
 
@@ -90,15 +90,15 @@ Partial Public Class frmConfig
             Me.txtSerial.Text = .SerialNumber
 
          End With 'V1_0
-      ElseIf TypeOf mduSelected Is ModuleDevice Then 'V1_1
-         Dim mduV11Temp As ModuleDevice = CType(mduSelected, ModuleDevice)
+      ElseIf TypeOf mduSelected Is ModuleBaseV1_1 Then 'V1_1
+         Dim mduV11Temp As ModuleBaseV1_1 = CType(mduSelected, ModuleBaseV1_1)
          With mduV11Temp
 
             'Name, DHCP, IP, Netmask, Gatway, ConnectionMode
             Me.txtName.Text = .Name
 
 
-            If (.EnableDHCP = ModuleDevice.enmEnable.Enable) Then
+            If (.EnableDHCP = ModuleBaseV1_1.enmEnable.Enable) Then
                Me.radOnDhcp.Checked = True
                Me.gpbOffDHCP.Enabled = False
                Me.ipdIP.Text = "0.0.0.0"
@@ -113,11 +113,11 @@ Partial Public Class frmConfig
             End If
 
             Select Case .ConnectMode
-               Case ModuleDevice.enmConnectMode.UDP
+               Case ModuleBaseV1_1.enmConnectMode.UDP
                   Me.cmbOpm.SelectedIndex = 0
-               Case ModuleDevice.enmConnectMode.TCP_Client
+               Case ModuleBaseV1_1.enmConnectMode.TCP_Client
                   Me.cmbOpm.SelectedIndex = 1
-               Case ModuleDevice.enmConnectMode.TCP_Server
+               Case ModuleBaseV1_1.enmConnectMode.TCP_Server
                   Me.cmbOpm.SelectedIndex = 2
             End Select
 
@@ -188,15 +188,15 @@ Partial Public Class frmConfig
 
 
          End With ' V1_1
-      ElseIf TypeOf mduSelected Is ModuleConfigBase Then ' V1_2
-         Dim mduV12Temp As ModuleConfigBase = CType(mduSelected, ModuleConfigBase)
+      ElseIf TypeOf mduSelected Is ModuleBaseV1_2 Then ' V1_2
+         Dim mduV12Temp As ModuleBaseV1_2 = CType(mduSelected, ModuleBaseV1_2)
          With mduV12Temp
 
             'Name, DHCP, IP, Netmask, Gatway, ConnectionMode
             Me.txtName.Text = .Name
 
 
-            If (.EnableDHCP = ModuleConfigBase.enmEnable.Enable) Then
+            If (.EnableDHCP = ModuleBaseV1_2.enmEnable.Enable) Then
                Me.radOnDhcp.Checked = True
                Me.gpbOffDHCP.Enabled = False
                Me.ipdIP.Text = "0.0.0.0"
@@ -211,7 +211,7 @@ Partial Public Class frmConfig
             End If
 
             'User Domain Name Server
-            If .EnableUserDNS = ModuleConfigBase.enmEnable.Enable Then
+            If .EnableUserDNS = ModuleBaseV1_2.enmEnable.Enable Then
                Me.radOnUserDNS.Checked = True
                Me.ipdPriDNS.Text = .PrimaryDNSServer
                Me.ipdSeconDNS.Text = .SecondaryDNSServer
@@ -225,11 +225,11 @@ Partial Public Class frmConfig
 
             'Connect Mode
             Select Case .ConnectMode
-               Case ModuleConfigBase.enmConnectMode.UDP
+               Case ModuleBaseV1_2.enmConnectMode.UDP
                   Me.cmbOpm.SelectedIndex = 0
-               Case ModuleConfigBase.enmConnectMode.TCP_Client
+               Case ModuleBaseV1_2.enmConnectMode.TCP_Client
                   Me.cmbOpm.SelectedIndex = 1
-               Case ModuleConfigBase.enmConnectMode.TCP_Server
+               Case ModuleBaseV1_2.enmConnectMode.TCP_Server
                   Me.cmbOpm.SelectedIndex = 2
             End Select
 
@@ -257,7 +257,7 @@ Partial Public Class frmConfig
                      Me.ipdTcpcRems(OrderTcpc).Text = .RemoteIP
                   Else 'Tcpc1
                      Me.ipdTcpcRems(OrderTcpc).Text = "0.0.0.0"
-                     If mduV12Temp.EnableDNS = ModuleConfigBase.enmEnable.Enable Then
+                     If mduV12Temp.EnableDNS = ModuleBaseV1_2.enmEnable.Enable Then
                         Me.txtTcpcRem1.Text = .RemoteHostName
                      Else
                         Me.txtTcpcRem1.Text = .RemoteIP
@@ -323,12 +323,12 @@ Partial Public Class frmConfig
             Me.cmbStripChar.SelectedIndex = .StripChar
             '3 chieu
             Select Case .DelimiterCtrl
-               Case ModuleConfigBase.enmDelimiterCtrl.NotUse ' Not Use(0)
+               Case ModuleBaseV1_2.enmDelimiterCtrl.NotUse ' Not Use(0)
                   Me.chkDelimit.Checked = False
-               Case ModuleConfigBase.enmDelimiterCtrl.Delimiter1 ' Delimiter 1(1)
+               Case ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1 ' Delimiter 1(1)
                   Me.chkDelimit.Checked = True
                   Me.radDlm1.Checked = True
-               Case ModuleConfigBase.enmDelimiterCtrl.Delimiter1_2 ' Delimiter 1 -2(2)
+               Case ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1_2 ' Delimiter 1 -2(2)
                   Me.chkDelimit.Checked = True
                   Me.radDlm12.Checked = True
             End Select
@@ -378,7 +378,7 @@ Partial Public Class frmConfig
    Private Sub numUdpCon_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numUdpCon.SelectedIndexChanged
       If Me.numUdpCon.SelectedIndex = -1 Then
          Exit Sub
-      ElseIf TypeOf mduSelected Is ModuleConfigBase OrElse TypeOf mduSelected Is ModuleDevice Then
+      ElseIf TypeOf mduSelected Is ModuleBaseV1_2 OrElse TypeOf mduSelected Is ModuleBaseV1_1 Then
          For i As Integer = 0 To 3
             If i <= Me.numUdpCon.SelectedIndex Then
                Me.pnlUdpcRems(i).Visible = True
@@ -386,7 +386,7 @@ Partial Public Class frmConfig
                Me.pnlUdpcRems(i).Visible = False
             End If
          Next
-      ElseIf TypeOf mduSelected Is NetworkModuleBase Then
+      ElseIf TypeOf mduSelected Is ModuleBaseV1_0 Then
          Me.pnlUdpcRems(0).Visible = True
          For i As Integer = 1 To 3
             Me.pnlUdpcRems(i).Visible = False

@@ -121,7 +121,7 @@ Partial Public Class frmConfig
     Private Sub ShowFormVersion()
         ' The TypeOf checks run in order, so a module that matches more than one type takes the
         ' first branch.
-        If TypeOf (mduSelected) Is NetworkModuleBase Then
+        If TypeOf (mduSelected) Is ModuleBaseV1_0 Then
             pnlUserDNS.Visible = False
 
             ' Module types with a single link reset the selector to the first entry before hiding
@@ -140,7 +140,7 @@ Partial Public Class frmConfig
             ' Setting Maximum below the current Value lowers Value to the new Maximum. Switching
             ' to a module limited to 1024 therefore clips a larger stored packet length.
             nudPakLen.Maximum = UInt16.MaxValue
-        ElseIf TypeOf (mduSelected) Is ModuleDevice Then
+        ElseIf TypeOf (mduSelected) Is ModuleBaseV1_1 Then
             pnlUserDNS.Visible = False
 
             cmbTcpServerNum.SelectedIndex = 0
@@ -154,7 +154,7 @@ Partial Public Class frmConfig
             ipdTcpcRem1.Visible = True
             Label59.Text = "1:  IP Address"
             nudPakLen.Maximum = UInt16.MaxValue
-        ElseIf TypeOf (mduSelected) Is ModuleConfigBase Then
+        ElseIf TypeOf (mduSelected) Is ModuleBaseV1_2 Then
             pnlUserDNS.Visible = True
 
             cmbTcpServerNum.Visible = True
@@ -182,22 +182,22 @@ Partial Public Class frmConfig
     Private Sub radOffDhcp_CheckedChanged(sender As Object, e As EventArgs) Handles radOffDhcp.CheckedChanged
         If radOffDhcp.Checked Then
             gpbOffDHCP.Enabled = True
-            If TypeOf (mduSelected) Is NetworkModuleBase Then
-                Dim mduUsing As NetworkModuleBase = mduSelected
+            If TypeOf (mduSelected) Is ModuleBaseV1_0 Then
+                Dim mduUsing As ModuleBaseV1_0 = mduSelected
                 With mduUsing
                     ipdIP.Text = .IPAddress
                     ipdNet.Text = .Netmask
                     ipdDefg.Text = .DefaultGateway
                 End With
-            ElseIf TypeOf (mduSelected) Is ModuleDevice Then
-                Dim mduUsing As ModuleDevice = mduSelected
+            ElseIf TypeOf (mduSelected) Is ModuleBaseV1_1 Then
+                Dim mduUsing As ModuleBaseV1_1 = mduSelected
                 With mduUsing
                     ipdIP.Text = .IPAddress
                     ipdNet.Text = .Netmask
                     ipdDefg.Text = .DefaultGateway
                 End With
-            ElseIf TypeOf (mduSelected) Is ModuleConfigBase Then
-                Dim mduUsing As ModuleConfigBase = mduSelected
+            ElseIf TypeOf (mduSelected) Is ModuleBaseV1_2 Then
+                Dim mduUsing As ModuleBaseV1_2 = mduSelected
                 With mduUsing
                     ipdIP.Text = .IPAddress
                     ipdNet.Text = .Netmask
@@ -225,10 +225,10 @@ Partial Public Class frmConfig
     Private Sub radOnUserDNS_CheckedChanged(sender As Object, e As EventArgs) Handles radOnUserDNS.CheckedChanged
         gpbOnUserDNS.Enabled = radOnUserDNS.Checked
         If radOnUserDNS.Checked Then
-            ' Only ModuleConfigBase supplies stored DNS servers here. For other types, the boxes
+            ' Only ModuleBaseV1_2 supplies stored DNS servers here. For other types, the boxes
             ' keep whatever they already showed.
-            If TypeOf (mduSelected) Is ModuleConfigBase Then
-                Dim mduUsing As ModuleConfigBase = mduSelected
+            If TypeOf (mduSelected) Is ModuleBaseV1_2 Then
+                Dim mduUsing As ModuleBaseV1_2 = mduSelected
                 With mduUsing
                     ipdPriDNS.Text = .PrimaryDNSServer
                     ipdSeconDNS.Text = .SecondaryDNSServer
@@ -246,7 +246,7 @@ Partial Public Class frmConfig
         ' SelectedIndex is -1 while nothing is selected, and the loop would then hide every panel.
         ' Leaving early keeps the current layout.
         If cmbTcpcNum.SelectedIndex = -1 Then Exit Sub
-        If TypeOf (mduSelected) Is ModuleConfigBase OrElse TypeOf (mduSelected) Is ModuleDevice Then
+        If TypeOf (mduSelected) Is ModuleBaseV1_2 OrElse TypeOf (mduSelected) Is ModuleBaseV1_1 Then
             For i = 0 To 3
                 ' Index k shows panels 0 to k, so index 2 shows three panels. pnlTcpcRems must
                 ' hold four entries.
@@ -256,7 +256,7 @@ Partial Public Class frmConfig
                     pnlTcpcRems(i).Visible = False
                 End If
             Next
-        ElseIf TypeOf (mduSelected) Is NetworkModuleBase Then
+        ElseIf TypeOf (mduSelected) Is ModuleBaseV1_0 Then
             pnlTcpcRems(0).Visible = True
             For i = 1 To 3
                 pnlTcpcRems(i).Visible = False
@@ -266,7 +266,7 @@ Partial Public Class frmConfig
 
     Private Sub cmbTcpServerNum_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTcpServerNum.SelectedIndexChanged
         If cmbTcpServerNum.SelectedIndex = -1 Then Exit Sub
-        If TypeOf (mduSelected) Is ModuleConfigBase Then
+        If TypeOf (mduSelected) Is ModuleBaseV1_2 Then
             For i = 0 To 3
                 If i <= cmbTcpServerNum.SelectedIndex Then
                     pnlTcpServers(i).Visible = True
@@ -274,8 +274,8 @@ Partial Public Class frmConfig
                     pnlTcpServers(i).Visible = False
                 End If
             Next
-        ElseIf TypeOf (mduSelected) Is ModuleDevice OrElse TypeOf (mduSelected) Is NetworkModuleBase Then
-            ' ModuleDevice and NetworkModuleBase get exactly one server panel, whatever the
+        ElseIf TypeOf (mduSelected) Is ModuleBaseV1_1 OrElse TypeOf (mduSelected) Is ModuleBaseV1_0 Then
+            ' ModuleBaseV1_1 and ModuleBaseV1_0 get exactly one server panel, whatever the
             ' selector says.
             pnlTcpServers(0).Visible = True
             For i = 1 To 3
@@ -290,15 +290,15 @@ Partial Public Class frmConfig
     ''' </summary>
     Private Function SaveFrmControl() As Boolean
         Try
-            If TypeOf (mduSelected) Is NetworkModuleBase Then
-                Dim mduUsing As NetworkModuleBase = mduSelected
+            If TypeOf (mduSelected) Is ModuleBaseV1_0 Then
+                Dim mduUsing As ModuleBaseV1_0 = mduSelected
                 With mduUsing
                     .Name = txtName.Text
                     'DHCP
                     If radOnDhcp.Checked Then
-                        .EnableDHCP = NetworkModuleBase.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_0.enmEnable.Enable
                     Else
-                        .EnableDHCP = NetworkModuleBase.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_0.enmEnable.Disable
                         ' Address, mask and gateway are written only for a static setup. With DHCP
                         ' on, the module keeps its stored values.
                         .IPAddress = ipdIP.Text
@@ -307,17 +307,17 @@ Partial Public Class frmConfig
                     End If
                     Select Case cmbOpm.Text
                         Case "UDP"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.UDP
                         Case "TCP (Client)"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.TCP_Client
                         Case "TCP (Server)"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.TCP_Server
                     End Select
                     ' Only slot 0 of clients and servers is written for this type. Both are always
                     ' enabled, whichever connect mode is chosen.
                     .TcpClients(0).Enable = True
                     .TcpServers(0).Enable = True
-                    .ConnectAt = NetworkModuleBase.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_0.enmConnectAt.PowerUp
 
                     With .TcpServers(0)
                         .ListenPort = nudTcpServerPorts(0).Value
@@ -355,26 +355,26 @@ Partial Public Class frmConfig
                     .DelimiterHex2 = nudDlmHex2.Value
                     .StripChar = cmbStripChar.SelectedIndex
                 End With
-            ElseIf TypeOf (mduSelected) Is ModuleDevice Then
-                Dim mduUsing As ModuleDevice = mduSelected
+            ElseIf TypeOf (mduSelected) Is ModuleBaseV1_1 Then
+                Dim mduUsing As ModuleBaseV1_1 = mduSelected
                 With mduUsing
                     .Name = txtName.Text
                     'DHCP
                     If radOnDhcp.Checked Then
-                        .EnableDHCP = ModuleDevice.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_1.enmEnable.Enable
                     Else
-                        .EnableDHCP = ModuleDevice.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_1.enmEnable.Disable
                         .IPAddress = ipdIP.Text
                         .Netmask = ipdNet.Text
                         .DefaultGateway = ipdDefg.Text
                     End If
                     Select Case cmbOpm.Text
                         Case "UDP"
-                            .ConnectMode = ModuleDevice.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.UDP
                         Case "TCP (Client)"
-                            .ConnectMode = ModuleDevice.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Client
                         Case "TCP (Server)"
-                            .ConnectMode = ModuleDevice.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Server
                     End Select
                     ' Four slots are switched here, so TcpClients and TcpServers must hold at
                     ' least four entries. The first SelectedIndex + 1 are enabled; for example,
@@ -393,7 +393,7 @@ Partial Public Class frmConfig
                             .TcpServers(i).Enable = False
                         End If
                     Next
-                    .ConnectAt = ModuleDevice.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_1.enmConnectAt.PowerUp
 
                     For Each tcpServer As clsTcpServer In .TcpServers
                         With tcpServer
@@ -434,34 +434,34 @@ Partial Public Class frmConfig
                     .DelimiterHex2 = nudDlmHex2.Value
                     .StripChar = cmbStripChar.SelectedIndex
                 End With
-            ElseIf TypeOf (mduSelected) Is ModuleConfigBase Then
-                Dim mduUsing As ModuleConfigBase = mduSelected
+            ElseIf TypeOf (mduSelected) Is ModuleBaseV1_2 Then
+                Dim mduUsing As ModuleBaseV1_2 = mduSelected
                 With mduUsing
                     .Name = txtName.Text
                     'DHCP
                     If radOnDhcp.Checked Then
-                        .EnableDHCP = ModuleConfigBase.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_2.enmEnable.Enable
                     Else
-                        .EnableDHCP = ModuleConfigBase.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_2.enmEnable.Disable
                         .IPAddress = ipdIP.Text
                         .Netmask = ipdNet.Text
                         .DefaultGateway = ipdDefg.Text
                     End If
 
                     If radOnUserDNS.Checked Then
-                        .EnableUserDNS = ModuleConfigBase.enmEnable.Enable
+                        .EnableUserDNS = ModuleBaseV1_2.enmEnable.Enable
                         .PrimaryDNSServer = ipdPriDNS.Text
                         .SecondaryDNSServer = ipdSeconDNS.Text
                     Else
-                        .EnableUserDNS = ModuleConfigBase.enmEnable.Disable
+                        .EnableUserDNS = ModuleBaseV1_2.enmEnable.Disable
                     End If
                     Select Case cmbOpm.Text
                         Case "UDP"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.UDP
                         Case "TCP (Client)"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.TCP_Client
                         Case "TCP (Server)"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.TCP_Server
                     End Select
                     ' Counts are SelectedIndex + 1, so index 3 means four links. With no selection
                     ' the count is 0 and every slot is disabled.
@@ -473,7 +473,7 @@ Partial Public Class frmConfig
                             .TcpClients(i).Enable = False
                         End If
                     Next
-                    .ConnectAt = ModuleConfigBase.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_2.enmConnectAt.PowerUp
 
                     .TcpServersEnable = cmbTcpServerNum.SelectedIndex + 1
                     For i = 0 To 3
@@ -515,11 +515,11 @@ Partial Public Class frmConfig
                                 .RemoteIP = ipdTcpcRems(iOrder).Text
                             Else
                                 If Func.isIPAddress(txtTcpcRem1.Text) Then
-                                    mduUsing.EnableDNS = ModuleConfigBase.enmEnable.Disable
+                                    mduUsing.EnableDNS = ModuleBaseV1_2.enmEnable.Disable
                                     .RemoteIP = txtTcpcRem1.Text
                                     .RemoteHostName = ""
                                 Else
-                                    mduUsing.EnableDNS = ModuleConfigBase.enmEnable.Enable
+                                    mduUsing.EnableDNS = ModuleBaseV1_2.enmEnable.Enable
                                     .RemoteHostName = txtTcpcRem1.Text
                                     .RemoteIP = "0.0.0.0"
                                 End If
@@ -560,16 +560,16 @@ Partial Public Class frmConfig
                     .DelimiterHex2 = nudDlmHex2.Value
                     .StripChar = cmbStripChar.SelectedIndex
                     If chkDelimit.Checked = False Then
-                        .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.NotUse
+                        .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.NotUse
                     Else
                         If chkDelimit.Checked Then
                             ' If neither option button is checked, DelimiterCtrl keeps its
                             ' previous value.
                             If radDlm1.Checked Then
-                                .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.Delimiter1
+                                .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1
                             End If
                             If radDlm12.Checked Then
-                                .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.Delimiter1_2
+                                .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1_2
                             End If
                         End If
                     End If

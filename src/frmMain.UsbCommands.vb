@@ -248,8 +248,8 @@ Partial Public Class frmMain
         If TcpClientCountCombo.SelectedIndex = -1 Then Exit Sub
         Dim i As Integer
         ' SelectedIndex n shows panels 0 to n, so index 0 means one client. The first type that
-        ' matches wins. NetworkModuleBase modules always show a single remote panel.
-        If TypeOf (Data.mduUSB) Is ModuleConfigBase OrElse TypeOf (Data.mduUSB) Is ModuleDevice Then
+        ' matches wins. ModuleBaseV1_0 modules always show a single remote panel.
+        If TypeOf (Data.mduUSB) Is ModuleBaseV1_2 OrElse TypeOf (Data.mduUSB) Is ModuleBaseV1_1 Then
             For i = 0 To 3
                 If i <= TcpClientCountCombo.SelectedIndex Then
                     pnlTcpcRems(i).Visible = True
@@ -257,7 +257,7 @@ Partial Public Class frmMain
                     pnlTcpcRems(i).Visible = False
                 End If
             Next
-        ElseIf TypeOf (Data.mduUSB) Is NetworkModuleBase Then
+        ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_0 Then
             pnlTcpcRems(0).Visible = True
             For i = 1 To 3
                 pnlTcpcRems(i).Visible = False
@@ -268,9 +268,9 @@ Partial Public Class frmMain
     Private Sub cmbTcpServerNum_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbTcpServerNum.SelectedIndexChanged
         If cmbTcpServerNum.SelectedIndex = -1 Then Exit Sub
         Dim i As Integer
-        ' Only ModuleConfigBase modules get up to four servers. ModuleDevice and NetworkModuleBase
+        ' Only ModuleBaseV1_2 modules get up to four servers. ModuleBaseV1_1 and ModuleBaseV1_0
         ' always show one server panel.
-        If TypeOf (Data.mduUSB) Is ModuleConfigBase Then
+        If TypeOf (Data.mduUSB) Is ModuleBaseV1_2 Then
             For i = 0 To 3
                 If i <= cmbTcpServerNum.SelectedIndex Then
                     pnlTcpServers(i).Visible = True
@@ -278,7 +278,7 @@ Partial Public Class frmMain
                     pnlTcpServers(i).Visible = False
                 End If
             Next
-        ElseIf TypeOf (Data.mduUSB) Is ModuleDevice OrElse TypeOf (Data.mduUSB) Is NetworkModuleBase Then
+        ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_1 OrElse TypeOf (Data.mduUSB) Is ModuleBaseV1_0 Then
             pnlTcpServers(0).Visible = True
             For i = 1 To 3
                 pnlTcpServers(i).Visible = False
@@ -292,20 +292,20 @@ Partial Public Class frmMain
         ' first match wins.
         If radOffDhcp.Checked Then
             DhcpOffGroup.Enabled = True
-            If TypeOf (Data.mduUSB) Is NetworkModuleBase Then
-                With DirectCast(Data.mduUSB, NetworkModuleBase)
+            If TypeOf (Data.mduUSB) Is ModuleBaseV1_0 Then
+                With DirectCast(Data.mduUSB, ModuleBaseV1_0)
                     IpAddressBox.Text = .IPAddress
                     ipdNet.Text = .Netmask
                     ipdDefg.Text = .DefaultGateway
                 End With
-            ElseIf TypeOf (Data.mduUSB) Is ModuleDevice Then
-                With DirectCast(Data.mduUSB, ModuleDevice)
+            ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_1 Then
+                With DirectCast(Data.mduUSB, ModuleBaseV1_1)
                     IpAddressBox.Text = .IPAddress
                     ipdNet.Text = .Netmask
                     ipdDefg.Text = .DefaultGateway
                 End With
-            ElseIf TypeOf (Data.mduUSB) Is ModuleConfigBase Then
-                With DirectCast(Data.mduUSB, ModuleConfigBase)
+            ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_2 Then
+                With DirectCast(Data.mduUSB, ModuleBaseV1_2)
                     IpAddressBox.Text = .IPAddress
                     ipdNet.Text = .Netmask
                     ipdDefg.Text = .DefaultGateway
@@ -328,10 +328,10 @@ Partial Public Class frmMain
     Private Sub radOnUserDNS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radOnUserDNS.CheckedChanged
         gpbOnUserDNS.Enabled = radOnUserDNS.Checked
         If radOnUserDNS.Checked Then
-            ' Only ModuleConfigBase fills the stored DNS servers. For other types the fields keep
+            ' Only ModuleBaseV1_2 fills the stored DNS servers. For other types the fields keep
             ' whatever text they already had.
-            If TypeOf (Data.mduUSB) Is ModuleConfigBase Then
-                With DirectCast(Data.mduUSB, ModuleConfigBase)
+            If TypeOf (Data.mduUSB) Is ModuleBaseV1_2 Then
+                With DirectCast(Data.mduUSB, ModuleBaseV1_2)
                     ipdPriDNS.Text = .PrimaryDNSServer
                     ipdSeconDNS.Text = .SecondaryDNSServer
                 End With
@@ -351,7 +351,7 @@ Partial Public Class frmMain
         If TcpClientCountCombo.SelectedIndex = -1 Then Exit Sub
         Dim i As Integer
 
-        If TypeOf (Data.mduUSB) Is ModuleConfigBase OrElse TypeOf (Data.mduUSB) Is ModuleDevice Then
+        If TypeOf (Data.mduUSB) Is ModuleBaseV1_2 OrElse TypeOf (Data.mduUSB) Is ModuleBaseV1_1 Then
             pnlUdpcRems(0).Visible = True
             For i = 0 To 3
                 If i <= numUdpCon.SelectedIndex Then
@@ -360,7 +360,7 @@ Partial Public Class frmMain
                     pnlUdpcRems(i).Visible = False
                 End If
             Next
-        ElseIf TypeOf (Data.mduUSB) Is NetworkModuleBase Then
+        ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_0 Then
             pnlUdpcRems(0).Visible = True
             For i = 1 To 3
                 pnlUdpcRems(i).Visible = False

@@ -44,10 +44,10 @@ Partial Public Class frmMain
     ''' branch. An object matching none leaves every control unchanged.
     ''' </summary>
     Private Sub RefreshControl()
-        If TypeOf Data.mduUSB Is NetworkModuleBase Then
-            With CType(Data.mduUSB, NetworkModuleBase)
+        If TypeOf Data.mduUSB Is ModuleBaseV1_0 Then
+            With CType(Data.mduUSB, ModuleBaseV1_0)
                 txtName.Text = .Name
-                If .EnableDHCP = NetworkModuleBase.enmEnable.Enable Then
+                If .EnableDHCP = ModuleBaseV1_0.enmEnable.Enable Then
                     DhcpOnRadio.Checked = True
                     DhcpOffGroup.Enabled = False
                     IpAddressBox.Text = "0.0.0.0"
@@ -64,11 +64,11 @@ Partial Public Class frmMain
                 ' There is no Case Else, so any other mode leaves the combo on its previous
                 ' selection.
                 Select Case .ConnectMode
-                    Case NetworkModuleBase.enmConnectMode.UDP
+                    Case ModuleBaseV1_0.enmConnectMode.UDP
                         ConnectModeCombo.SelectedIndex = 0
-                    Case NetworkModuleBase.enmConnectMode.TCP_Client
+                    Case ModuleBaseV1_0.enmConnectMode.TCP_Client
                         ConnectModeCombo.SelectedIndex = 1
-                    Case NetworkModuleBase.enmConnectMode.TCP_Server
+                    Case ModuleBaseV1_0.enmConnectMode.TCP_Server
                         ConnectModeCombo.SelectedIndex = 2
                 End Select
 
@@ -131,10 +131,10 @@ Partial Public Class frmMain
             End With
 
 
-        ElseIf TypeOf Data.mduUSB Is ModuleDevice Then
-            With CType(Data.mduUSB, ModuleDevice)
+        ElseIf TypeOf Data.mduUSB Is ModuleBaseV1_1 Then
+            With CType(Data.mduUSB, ModuleBaseV1_1)
                 txtName.Text = .Name
-                If .EnableDHCP = ModuleDevice.enmEnable.Enable Then
+                If .EnableDHCP = ModuleBaseV1_1.enmEnable.Enable Then
                     DhcpOnRadio.Checked = True
                     DhcpOffGroup.Enabled = False
                     IpAddressBox.Text = "0.0.0.0"
@@ -149,11 +149,11 @@ Partial Public Class frmMain
                 End If
 
                 Select Case .ConnectMode
-                    Case ModuleDevice.enmConnectMode.UDP
+                    Case ModuleBaseV1_1.enmConnectMode.UDP
                         ConnectModeCombo.SelectedIndex = 0
-                    Case ModuleDevice.enmConnectMode.TCP_Client
+                    Case ModuleBaseV1_1.enmConnectMode.TCP_Client
                         ConnectModeCombo.SelectedIndex = 1
-                    Case ModuleDevice.enmConnectMode.TCP_Server
+                    Case ModuleBaseV1_1.enmConnectMode.TCP_Server
                         ConnectModeCombo.SelectedIndex = 2
                 End Select
 
@@ -209,10 +209,10 @@ Partial Public Class frmMain
 
             End With
 
-        ElseIf TypeOf Data.mduUSB Is ModuleConfigBase Then
-            With CType(Data.mduUSB, ModuleConfigBase)
+        ElseIf TypeOf Data.mduUSB Is ModuleBaseV1_2 Then
+            With CType(Data.mduUSB, ModuleBaseV1_2)
                 txtName.Text = .Name
-                If .EnableDHCP = ModuleConfigBase.enmEnable.Enable Then
+                If .EnableDHCP = ModuleBaseV1_2.enmEnable.Enable Then
                     DhcpOnRadio.Checked = True
                     DhcpOffGroup.Enabled = False
                     IpAddressBox.Text = "0.0.0.0"
@@ -226,7 +226,7 @@ Partial Public Class frmMain
                     ipdDefg.Text = .DefaultGateway
                 End If
 
-                If .EnableUserDNS = ModuleConfigBase.enmEnable.Enable Then
+                If .EnableUserDNS = ModuleBaseV1_2.enmEnable.Enable Then
                     radOnUserDNS.Checked = True
 
                     ipdPriDNS.Text = .PrimaryDNSServer
@@ -241,11 +241,11 @@ Partial Public Class frmMain
                 End If
 
                 Select Case .ConnectMode
-                    Case ModuleConfigBase.enmConnectMode.UDP
+                    Case ModuleBaseV1_2.enmConnectMode.UDP
                         ConnectModeCombo.SelectedIndex = 0
-                    Case ModuleConfigBase.enmConnectMode.TCP_Client
+                    Case ModuleBaseV1_2.enmConnectMode.TCP_Client
                         ConnectModeCombo.SelectedIndex = 1
-                    Case ModuleConfigBase.enmConnectMode.TCP_Server
+                    Case ModuleBaseV1_2.enmConnectMode.TCP_Server
                         ConnectModeCombo.SelectedIndex = 2
                 End Select
 
@@ -281,7 +281,7 @@ Partial Public Class frmMain
                             ipdTcpcRems(idx).Text = .RemoteIP
                         Else
                             ipdTcpcRems(idx).Text = "0.0.0.0"
-                            If CType(Data.mduUSB, ModuleConfigBase).EnableDNS = ModuleConfigBase.enmEnable.Enable Then
+                            If CType(Data.mduUSB, ModuleBaseV1_2).EnableDNS = ModuleBaseV1_2.enmEnable.Enable Then
                                 txtTcpcRem1.Text = .RemoteHostName
                             Else
                                 txtTcpcRem1.Text = .RemoteIP
@@ -360,16 +360,16 @@ Partial Public Class frmMain
                 cmbStripChar.SelectedIndex = CInt(.StripChar)
                 ' With NotUse, neither radio button is changed here.
                 Select Case .DelimiterCtrl
-                    Case ModuleConfigBase.enmDelimiterCtrl.NotUse
+                    Case ModuleBaseV1_2.enmDelimiterCtrl.NotUse
                         chkDelimit.Checked = False
                         DelimiterGroup.Enabled = False
 
-                    Case ModuleConfigBase.enmDelimiterCtrl.Delimiter1
+                    Case ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1
                         chkDelimit.Checked = True
                         DelimiterGroup.Enabled = True
                         Delimiter1Radio.Checked = True
 
-                    Case ModuleConfigBase.enmDelimiterCtrl.Delimiter1_2
+                    Case ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1_2
                         chkDelimit.Checked = True
                         DelimiterGroup.Enabled = True
                         Delimiter12Radio.Checked = True

@@ -12,8 +12,8 @@ Partial Class frmMain
     Private Function SaveFrmControl() As Boolean
         Try
             '   > 1.0
-            If TypeOf (Data.mduUSB) Is NetworkModuleBase Then
-                With CType(Data.mduUSB, NetworkModuleBase)
+            If TypeOf (Data.mduUSB) Is ModuleBaseV1_0 Then
+                With CType(Data.mduUSB, ModuleBaseV1_0)
                     '   > Module name.
                     .Name = Me.txtName.Text
 
@@ -21,9 +21,9 @@ Partial Class frmMain
                     If Me.DhcpOnRadio.Checked Then
                         ' With DHCP on, the IP address, netmask and gateway boxes are not copied,
                         ' so the module keeps its earlier static values.
-                        .EnableDHCP = NetworkModuleBase.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_0.enmEnable.Enable
                     Else
-                        .EnableDHCP = NetworkModuleBase.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_0.enmEnable.Disable
 
                         '   > IP Address
                         .IPAddress = Me.IpAddressBox.Text
@@ -40,13 +40,13 @@ Partial Class frmMain
                         ' The match is on the exact item text. If the combo text matches none of
                         ' these, ConnectMode keeps whatever value the module object already held.
                         Case "UDP"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.UDP
 
                         Case "TCP (Client)"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.TCP_Client
 
                         Case "TCP (Server)"
-                            .ConnectMode = NetworkModuleBase.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_0.enmConnectMode.TCP_Server
                     End Select
 
                     ' This module type gets exactly one client and one server, always enabled, and
@@ -54,7 +54,7 @@ Partial Class frmMain
                     .TcpClients(0).Enable = True
                     .TcpServers(0).Enable = True
 
-                    .ConnectAt = NetworkModuleBase.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_0.enmConnectAt.PowerUp
 
                     .TcpServers(0).ListenPort = Me.nudTcpServerPorts(0).Value
                     .TcpServers(0).AliveTMout = Me.nudTcpServerTmouts(0).Value
@@ -101,16 +101,16 @@ Partial Class frmMain
                 Return True
 
                 '   > 1.1
-            ElseIf TypeOf (Data.mduUSB) Is ModuleDevice Then
-                With CType(Data.mduUSB, ModuleDevice)
+            ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_1 Then
+                With CType(Data.mduUSB, ModuleBaseV1_1)
                     '   > Module name.
                     .Name = Me.txtName.Text
 
                     '   > DHCP Enable/Disable.
                     If Me.DhcpOnRadio.Checked Then
-                        .EnableDHCP = ModuleDevice.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_1.enmEnable.Enable
                     Else
-                        .EnableDHCP = ModuleDevice.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_1.enmEnable.Disable
 
                         '   > IP Address
                         .IPAddress = Me.IpAddressBox.Text
@@ -125,13 +125,13 @@ Partial Class frmMain
                     '   > Set Operation Mode.
                     Select Case Me.ConnectModeCombo.Text
                         Case "UDP"
-                            .ConnectMode = ModuleDevice.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.UDP
 
                         Case "TCP (Client)"
-                            .ConnectMode = ModuleDevice.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Client
 
                         Case "TCP (Server)"
-                            .ConnectMode = ModuleDevice.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_1.enmConnectMode.TCP_Server
                     End Select
 
                     '   > TCP Client
@@ -157,7 +157,7 @@ Partial Class frmMain
                         End If
                     Next i
 
-                    .ConnectAt = ModuleDevice.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_1.enmConnectAt.PowerUp
 
                     ' In this branch every server gets the port and timeout of the first control,
                     ' so all enabled servers share one listen port and one alive timeout.
@@ -215,20 +215,20 @@ Partial Class frmMain
                 Return True
 
                 '   > 1.2
-            ElseIf TypeOf (Data.mduUSB) Is ModuleConfigBase Then
+            ElseIf TypeOf (Data.mduUSB) Is ModuleBaseV1_2 Then
                 ' Kept in a local variable because inside the nested With blocks below the leading
                 ' dot refers to the server, client or UDP entry, so only this name still reaches
                 ' the module.
-                Dim mdu As ModuleConfigBase = CType(Data.mduUSB, ModuleConfigBase)
+                Dim mdu As ModuleBaseV1_2 = CType(Data.mduUSB, ModuleBaseV1_2)
                 With mdu
                     '   > Module name.
                     .Name = Me.txtName.Text
 
                     '   > DHCP Enable/Disable.
                     If Me.DhcpOnRadio.Checked Then
-                        .EnableDHCP = ModuleConfigBase.enmEnable.Enable
+                        .EnableDHCP = ModuleBaseV1_2.enmEnable.Enable
                     Else
-                        .EnableDHCP = ModuleConfigBase.enmEnable.Disable
+                        .EnableDHCP = ModuleBaseV1_2.enmEnable.Disable
 
                         '   > IP Address
                         .IPAddress = Me.IpAddressBox.Text
@@ -244,7 +244,7 @@ Partial Class frmMain
                     If Me.radOnUserDNS.Checked Then
                         ' The DNS server boxes are copied only when user DNS is chosen. Otherwise
                         ' the module keeps its previous server addresses.
-                        .EnableUserDNS = ModuleConfigBase.enmEnable.Enable
+                        .EnableUserDNS = ModuleBaseV1_2.enmEnable.Enable
 
                         '   > Primary DNS
                         .PrimaryDNSServer = Me.ipdPriDNS.Text
@@ -252,19 +252,19 @@ Partial Class frmMain
                         '   > Secondary DNS
                         .SecondaryDNSServer = Me.ipdSeconDNS.Text
                     Else
-                        .EnableUserDNS = ModuleConfigBase.enmEnable.Disable
+                        .EnableUserDNS = ModuleBaseV1_2.enmEnable.Disable
                     End If
 
                     '   > Set Operation Mode.
                     Select Case Me.ConnectModeCombo.Text
                         Case "UDP"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.UDP
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.UDP
 
                         Case "TCP (Client)"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.TCP_Client
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.TCP_Client
 
                         Case "TCP (Server)"
-                            .ConnectMode = ModuleConfigBase.enmConnectMode.TCP_Server
+                            .ConnectMode = ModuleBaseV1_2.enmConnectMode.TCP_Server
                     End Select
 
                     '   > Enable/Disable Number of Udp connection.
@@ -284,7 +284,7 @@ Partial Class frmMain
                     ' loop above. For example, index 3 gives 4.
                     .TcpClientsEnable() = Me.TcpClientCountCombo.SelectedIndex + 1
 
-                    .ConnectAt = ModuleConfigBase.enmConnectAt.PowerUp
+                    .ConnectAt = ModuleBaseV1_2.enmConnectAt.PowerUp
 
                     '   > TCP Server
                     Dim i As Integer
@@ -323,11 +323,11 @@ Partial Class frmMain
 
                             Else
                                 If Func.isIPAddress(Me.txtTcpcRem1.Text) Then
-                                    mdu.EnableDNS = ModuleConfigBase.enmEnable.Disable
+                                    mdu.EnableDNS = ModuleBaseV1_2.enmEnable.Disable
                                     .RemoteIP = Me.txtTcpcRem1.Text
                                     .RemoteHostName = ""
                                 Else
-                                    mdu.EnableDNS = ModuleConfigBase.enmEnable.Enable
+                                    mdu.EnableDNS = ModuleBaseV1_2.enmEnable.Enable
                                     .RemoteHostName = Me.txtTcpcRem1.Text
                                     .RemoteIP = "0.0.0.0"
                                 End If
@@ -387,18 +387,18 @@ Partial Class frmMain
 
                     '   > Enable/Disable Delimiter.
                     If (Me.chkDelimit.Checked = False) Then
-                        .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.NotUse
+                        .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.NotUse
 
                     ElseIf (Me.chkDelimit.Checked = True) Then
 
                         ' If the delimiter box is checked but neither radio button is,
                         ' DelimiterCtrl keeps its previous value.
                         If (Me.Delimiter1Radio.Checked = True) Then
-                            .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.Delimiter1
+                            .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1
                         End If
 
                         If (Me.Delimiter12Radio.Checked = True) Then
-                            .DelimiterCtrl = ModuleConfigBase.enmDelimiterCtrl.Delimiter1_2
+                            .DelimiterCtrl = ModuleBaseV1_2.enmDelimiterCtrl.Delimiter1_2
                         End If
 
                     End If
@@ -528,13 +528,13 @@ Partial Class frmMain
 
     ''' <summary>
     ''' Shows, hides and limits controls to suit the module type: packet length tops out at 65535
-    ''' for the first two types and at 1024 for ModuleConfigBase. The handlers at the end are called
+    ''' for the first two types and at 1024 for ModuleBaseV1_2. The handlers at the end are called
     ''' directly so dependent controls follow the values set here, because assigning an unchanged
     ''' SelectedIndex raises no SelectedIndexChanged event.
     ''' </summary>
     Private Sub ShowFormVersion()
 
-        If TypeOf (Me.Data.mduUSB) Is NetworkModuleBase Then
+        If TypeOf (Me.Data.mduUSB) Is ModuleBaseV1_0 Then
             '   > Disable Dns feature.
             Me.pnlUserDNS.Visible = False
 
@@ -557,7 +557,7 @@ Partial Class frmMain
             '   > Packet Length.
             Me.nudPakLen.Maximum = 65535
 
-        ElseIf TypeOf (Me.Data.mduUSB) Is ModuleDevice Then
+        ElseIf TypeOf (Me.Data.mduUSB) Is ModuleBaseV1_1 Then
             '   > Disable Dns feature.
             Me.pnlUserDNS.Visible = False
 
@@ -577,7 +577,7 @@ Partial Class frmMain
             '   > Packet Length.
             Me.nudPakLen.Maximum = 65535
 
-        ElseIf TypeOf (Me.Data.mduUSB) Is ModuleConfigBase Then
+        ElseIf TypeOf (Me.Data.mduUSB) Is ModuleBaseV1_2 Then
             '   > Enable Dns feature.
             Me.pnlUserDNS.Visible = True
 
@@ -589,7 +589,7 @@ Partial Class frmMain
             Me.TcpClientCountCombo.Visible = True
             Me.Label89.Visible = True
 
-            ' Only ModuleConfigBase accepts a host name for the first client, matching the
+            ' Only ModuleBaseV1_2 accepts a host name for the first client, matching the
             ' free-text handling in SaveFrmControl.
             Me.txtTcpcRem1.Visible = True
             Me.ipdTcpcRem1.Visible = False

@@ -3,7 +3,7 @@
 ''' box titled with strErrTitle and keeps the old value instead of throwing. Callers get no return
 ''' value telling them a set was refused.
 ''' </summary>
-Public MustInherit Class NetworkModuleBase
+Public MustInherit Class ModuleBaseV1_0
     Private ReadOnly f_Cul As New Globalization.CultureInfo("", True)
 
     Public Enum enmEnable As Byte

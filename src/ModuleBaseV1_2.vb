@@ -6,7 +6,7 @@ Imports System.Globalization
 ''' keeping the previous value, and never raises its own exception. Callers can tell a value was
 ''' refused only by reading it back. Subclasses supply the dialog caption through strErrTitle.
 ''' </summary>
-Public MustInherit Class ModuleConfigBase
+Public MustInherit Class ModuleBaseV1_2
     Sub New()
         ' Every address field starts as an array of the length its setters require. The string
         ' getters index 0..3 (or 0..5 for MAC) without checking.

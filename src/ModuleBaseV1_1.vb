@@ -8,7 +8,7 @@ Imports System.Runtime.InteropServices
 ''' titled by strErrTitle and keep the old value, so a caller cannot tell from the call alone that a
 ''' set failed.
 ''' </summary>
-Public MustInherit Class ModuleDevice
+Public MustInherit Class ModuleBaseV1_1
 
 #Region "DECLARE PROPERTY"
 
