@@ -192,10 +192,10 @@ Public Class LanModule
             Return False
         Else
             ' 148 is No_Ack and 147 is Ack. Any other first byte counts as a failure.
-            If bytRes(0) = 148 Then
+            If bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
-            ElseIf bytRes(0) = 147 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.Ack Then
                 'Thành công, khi nào thực hiện lệnh Save Module mới ghi vào flash!
                 Return True
             End If
@@ -216,10 +216,10 @@ Public Class LanModule
             MessageBox.Show("Module can not write data. Module isn't response.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         Else
-            If bytRes(0) = 148 Then
+            If bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
-            ElseIf bytRes(0) = 147 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.Ack Then
                 'Thành công, khi nào thực hiện lệnh Save Module mới ghi vào flash!
                 Return True
             End If
@@ -307,7 +307,7 @@ Public Class LanModule
 
                     ' 149 marks a read reply. Write-type replies are checked by the callers
                     ' instead, which treat 147 as Ack and 148 as No_Ack.
-                    If temp(0) <> 149 Then
+                    If temp(0) <> ILanMduable.enmPID.Response Then
                         MessageBox.Show("Packet Indentifier isn't Response.", "SendCommand - " & frmMain.ProgramName)
                         Console.WriteLine("Receive >> Packet Indentifier isn't Response.")
                         SendCommand = Nothing
@@ -398,9 +398,9 @@ Public Class LanModule
             Return False
         Else
             ' Only 147 counts as success. 148 and any other reply give the same failure message.
-            If bytRes(0) = 147 Then
+            If bytRes(0) = ILanMduable.enmPID.Ack Then
                 Return True
-            ElseIf bytRes(0) = 148 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Module cann't reset.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If
@@ -420,9 +420,9 @@ Public Class LanModule
             Return False
         Else
             ' Only 147 counts as success. Any other reply fails.
-            If bytRes(0) = 147 Then
+            If bytRes(0) = ILanMduable.enmPID.Ack Then
                 Return True
-            ElseIf bytRes(0) = 148 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Module cann't set default.", "Set default module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If
@@ -442,9 +442,9 @@ Public Class LanModule
             Return False
         Else
             ' Only 147 counts as success. Any other reply fails.
-            If bytRes(0) = 147 Then
+            If bytRes(0) = ILanMduable.enmPID.Ack Then
                 Return True
-            ElseIf bytRes(0) = 148 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Module cann't save.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
             End If
@@ -466,10 +466,10 @@ Public Class LanModule
             ' SendCommand has already shown the error, so no second message is shown here.
             Return False
         Else
-            If bytRes(0) = 148 Then
+            If bytRes(0) = ILanMduable.enmPID.NoAck Then
                 MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
-            ElseIf bytRes(0) = 147 Then
+            ElseIf bytRes(0) = ILanMduable.enmPID.Ack Then
                 'Thành công, khi nào thực hiện lệnh Save Module mới ghi vào flash!
                 Return True
             End If

@@ -190,7 +190,7 @@ Public Class LanModule2
                 ' Write Common Remote Hostname
                 Array.ConstrainedCopy(Func.GetBytes(Me.m_TcpClients.Item(0).RemoteHostName, 32), 0, Me.m_bytData, 256, 32)
                 ' Write Common Remote IP (Mode: TCP_Client/UDP)
-                Dim btLH() As Byte = {0, 0, 0, 0}
+                Dim emptyIP() As Byte = {0, 0, 0, 0}
                 If .ConnectMode = enmConnectMode.TCP_Client Then
                     ' Write RemoteIp OF RemoduleEnable
                     For Each objTcpClient As clsTcpClient In Me.m_TcpClients
@@ -201,13 +201,13 @@ Public Class LanModule2
                         End With
                     Next
                     ' Write InvalidPort
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 304, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 304, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 328, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 308, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 308, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 330, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 312, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 312, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 332, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 316, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 316, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 334, 2)
                 ElseIf .ConnectMode = enmConnectMode.UDP Then
                     For Each objUdpMode As clsUdp In Me.m_UdpModes
@@ -220,13 +220,13 @@ Public Class LanModule2
                         End With
                     Next
                     ' Write InvalidPort
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 304, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 304, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 328, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 308, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 308, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 330, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 312, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 312, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 332, 2)
-                    Array.ConstrainedCopy(btLH, 0, Me.m_bytData, 316, 4)
+                    Array.ConstrainedCopy(emptyIP, 0, Me.m_bytData, 316, 4)
                     Array.ConstrainedCopy(Func.GetBytes(1), 0, Me.m_bytData, 334, 2)
                 End If
                 Array.ConstrainedCopy(.DesIPLowBytArr, 0, Me.m_bytData, 336, 4)
@@ -363,7 +363,7 @@ Public Class LanModule2
         Try
             ' The station string is turned into 4 bytes. The same bytes address the request and
             ' must match bytes 1–4 of the reply.
-            Dim ModeArr() As Byte = Func.HexToBytArr(Func.StrToHex(Station, 4))
+            Dim StationArr() As Byte = Func.HexToBytArr(Func.StrToHex(Station, 4))
             Dim packet() As Byte
             Select Case PidMode
                 Case ILanMduable.enmPID.Read
@@ -396,7 +396,7 @@ Public Class LanModule2
             ' Every request shares this layout: byte 0 is the PID, bytes 1–4 the station, bytes
             ' 5–6 the address field, bytes 7–8 the size field, and data starts at byte 9.
             packet(0) = PidMode
-            Array.ConstrainedCopy(ModeArr, 0, packet, 1, 4)
+            Array.ConstrainedCopy(StationArr, 0, packet, 1, 4)
 
             ' SendPacket
             frmMain.udpClient.Send(packet, packet.Length, frmMain.BroadcastIP, 8888)
@@ -422,19 +422,19 @@ Public Class LanModule2
                     If packet(0) = PidMode Then
                         GoTo NextPacket
                     End If
-                    If packet(1) <> ModeArr(0) Then
+                    If packet(1) <> StationArr(0) Then
                         Console.WriteLine("Receive >> Station incorrect!")
                         GoTo NextPacket
                     End If
-                    If packet(2) <> ModeArr(1) Then
+                    If packet(2) <> StationArr(1) Then
                         Console.WriteLine("Receive >> Station incorrect!")
                         GoTo NextPacket
                     End If
-                    If packet(3) <> ModeArr(2) Then
+                    If packet(3) <> StationArr(2) Then
                         Console.WriteLine("Receive >> Station incorrect!")
                         GoTo NextPacket
                     End If
-                    If packet(4) <> ModeArr(3) Then
+                    If packet(4) <> StationArr(3) Then
                         Console.WriteLine("Receive >> Station incorrect!")
                         GoTo NextPacket
                     End If
@@ -462,7 +462,7 @@ NextPacket:
                     End If
                     ' 149 marks a read response. The echoed address and size must match the
                     ' request with the same +257 offset.
-                    If packet(0) <> 149 Then
+                    If packet(0) <> ILanMduable.enmPID.Response Then
                         MessageBox.Show("Packet Indentifier isn't Response.", "SendCommand - " & frmMain.ProgramName)
                         Console.WriteLine("Receive >> Packet Indentifier isn't Response.")
                         Return Nothing
@@ -533,9 +533,9 @@ NextPacket:
             Return False
         End If
         ' 147 is the acknowledgment; 148 (No_Ack) and any other code count as failure.
-        If packet(0) = 147 Then
+        If packet(0) = ILanMduable.enmPID.Ack Then
             Return True
-        ElseIf packet(0) = 148 Then
+        ElseIf packet(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Module cann't reset.", "ResetModule module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         Else
@@ -551,9 +551,9 @@ NextPacket:
             frmMain.ShowTssl("Module isn't response.")
             Return False
         End If
-        If packet(0) = 147 Then
+        If packet(0) = ILanMduable.enmPID.Ack Then
             Return True
-        ElseIf packet(0) = 148 Then
+        ElseIf packet(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Module cann't set default.", "Set default module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         Else
@@ -569,9 +569,9 @@ NextPacket:
             frmMain.ShowTssl("Module isn't response.")
             Return False
         End If
-        If packet(0) = 147 Then
+        If packet(0) = ILanMduable.enmPID.Ack Then
             Return True
-        ElseIf packet(0) = 148 Then
+        ElseIf packet(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Module cann't save.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         Else
@@ -590,10 +590,10 @@ NextPacket:
             MessageBox.Show("Module can not write data. Module isn't response.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         End If
-        If data(0) = 148 Then
+        If data(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
-        ElseIf data(0) = 147 Then
+        ElseIf data(0) = ILanMduable.enmPID.Ack Then
             Return True
         Else
             MessageBox.Show("Module cann't write data. Module isn't response Ack.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -611,10 +611,10 @@ NextPacket:
             MessageBox.Show("Module can not write data. Module isn't response.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
         End If
-        If data(0) = 148 Then
+        If data(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
-        ElseIf data(0) = 147 Then
+        ElseIf data(0) = ILanMduable.enmPID.Ack Then
             Return True
         Else
             MessageBox.Show("Module cann't write data. Module isn't response Ack.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -633,10 +633,10 @@ NextPacket:
         If data Is Nothing Then
             Return False
         End If
-        If data(0) = 148 Then
+        If data(0) = ILanMduable.enmPID.NoAck Then
             MessageBox.Show("Write isn't complete. Module response No_Ack", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return False
-        ElseIf data(0) = 147 Then
+        ElseIf data(0) = ILanMduable.enmPID.Ack Then
             Return True
         Else
             MessageBox.Show("Module can not write data.", "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)

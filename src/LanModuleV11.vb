@@ -129,8 +129,8 @@ Public Class LanModuleV11
                 ' Each client's Order picks its slot: remote IP at 32 + Order*4 and port at 88 +
                 ' Order*2, so Order 7 lands at 60 and 102. An Order above 7 would collide with the
                 ' UDP range at 64 and the enable byte at 104.
-                For Each TcpClt As clsTcpClient In m_TcpClients
-                    With TcpClt
+                For Each tcpClient As clsTcpClient In m_TcpClients
+                    With tcpClient
                         Order = .Order
 
                         Array.ConstrainedCopy(.RemoteIPBytArr, 0, m_bytData, 32 + Order * 4, 4)
@@ -201,8 +201,8 @@ Public Class LanModuleV11
                 TcpClients(0).AliveTMout = Func.ToUInt16(bytIn, 30)
 
                 Dim Order As Integer
-                For Each Tclt As clsTcpClient In m_TcpClients
-                    With Tclt
+                For Each tcpClient As clsTcpClient In m_TcpClients
+                    With tcpClient
                         Order = .Order
 
                         Array.ConstrainedCopy(bytIn, 32 + Order * 4, .RemoteIPBytArr, 0, 4)

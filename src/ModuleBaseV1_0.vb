@@ -4,7 +4,6 @@
 ''' value telling them a set was refused.
 ''' </summary>
 Public MustInherit Class ModuleBaseV1_0
-    Private ReadOnly f_Cul As New Globalization.CultureInfo("", True)
 
     Public Enum enmEnable As Byte
         Disable = &H0
@@ -30,7 +29,6 @@ Public MustInherit Class ModuleBaseV1_0
     End Enum
 
     Public MustOverride ReadOnly Property strErrTitle() As String
-    Public Shared ReadOnly s_MinDate As DateTime
     Protected m_TcpClients As New List(Of clsTcpClient) 'TcpClients
     Private m_TcpClientsEnable As Byte() = {1} 'm_TcpClients(0).Enable
     'Tcp servers
@@ -112,7 +110,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_ConnectMode As enmConnectMode = enmConnectMode.UDP ' Mốc: 1.2 = UDP
+    Private m_ConnectMode As enmConnectMode = enmConnectMode.UDP
     Public Property ConnectMode() As enmConnectMode
         Get
             Return m_ConnectMode
@@ -128,7 +126,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_DestUDPPort As UInt16 = 1 ' Mốc: 1.8 = DestUDPPort
+    Private m_DestUDPPort As UInt16 = 1
     Public Property DestUDPPort() As UInt16
         Get
             Return m_DestUDPPort
@@ -143,7 +141,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_SourceUDPPort As UInt16 = 1 ' Mốc: 1.11 = SourceUDPPort
+    Private m_SourceUDPPort As UInt16 = 1
     Public Property SourceUDPPort() As UInt16
         Get
             Return m_SourceUDPPort
@@ -487,7 +485,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_PacketLength As UInt16 ' Mốc: 2.9 = PacketLength ' = Mod ForceTransmit
+    Private m_PacketLength As UInt16 ' = Mod ForceTransmit
     Public Property PacketLength() As UInt16
         Get
             Return m_PacketLength
@@ -501,7 +499,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_ForceTransmit As UInt16 ' Mốc: 2.10 = ForceTransmit ' = Mod PacketLength
+    Private m_ForceTransmit As UInt16 ' = Mod PacketLength
     Public Property ForceTransmit() As UInt16
         Get
             Return m_ForceTransmit
@@ -515,7 +513,7 @@ Public MustInherit Class ModuleBaseV1_0
         End Set
     End Property
 
-    Private m_PortCfg As New clsPortCfg ' Mốc: 2.12 = PortCfg
+    Private m_PortCfg As New clsPortCfg
     Public Property PortCfg() As clsPortCfg
         Get
             Return m_PortCfg

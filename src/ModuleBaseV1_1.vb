@@ -97,8 +97,6 @@ Public MustInherit Class ModuleBaseV1_1
 #End Region
 
 #Region "類別引入方法"
-    Private ReadOnly f_Cul As New CultureInfo("", True)
-    Public Shared ReadOnly s_MinDate As DateTime
 #End Region
 
 #Region "PROTECTED PROPERTY"

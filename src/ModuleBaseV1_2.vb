@@ -133,8 +133,6 @@ Public MustInherit Class ModuleBaseV1_2
     Private m_ModuleName As String = "RC33"
     Private m_ModuleVer As String = "_"
     Private m_SerialNumber As String = "0000"
-    Private ReadOnly f_Cul As New CultureInfo("", True)
-    Public Shared ReadOnly s_MinDate As Date
     ''' <summary>
     ''' The caption used by every validation message box in this class.
     ''' </summary>

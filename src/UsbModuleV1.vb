@@ -253,8 +253,8 @@ Public Class UsbModuleV1
         Dim bytRecv As Byte() = Me.SendCommand(IUsbMduable.enmPID.SaveConfig, 0, Nothing, 10000, 3)
         If bytRecv Is Nothing Then Return False
 
-        If bytRecv(0) = 148 Then Return False
-        If bytRecv(0) = 147 Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then Return False
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
         Return False
     End Function
 
@@ -262,8 +262,8 @@ Public Class UsbModuleV1
         Dim bytRecv As Byte() = Me.SendCommand(IUsbMduable.enmPID.ResetSystem, 0, Nothing, 10000, 3)
         If bytRecv Is Nothing Then Return False
 
-        If bytRecv(0) = 148 Then Return False
-        If bytRecv(0) = 147 Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then Return False
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
         Return False
     End Function
 
@@ -284,9 +284,9 @@ Public Class UsbModuleV1
 
         bytRecv = Me.SendCommand(IUsbMduable.enmPID.Write, Block, bytData, 10000, 3)
         If bytRecv Is Nothing Then Return False
-        If bytRecv(0) = 147 Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
         ' Any other code falls through to the Boolean default, False.
-        If bytRecv(0) = 148 Then Return False
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then Return False
     End Function
 
     Public Function WriteMacAddress(ByVal NewMacAddress() As Byte) As Boolean Implements IUsbMduable.WriteMacAddress
@@ -297,8 +297,8 @@ Public Class UsbModuleV1
         Dim bytRecv As Byte() = Me.SendCommand(IUsbMduable.enmPID.Write, Block, NewMacAddress, 10000, 3)
         If bytRecv Is Nothing Then Return False
 
-        If bytRecv(0) = 147 Then Return True
-        If bytRecv(0) = 148 Then
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             frmMain.ShowTssl("Module isn't Ack.")
             Return False
         End If
@@ -308,8 +308,8 @@ Public Class UsbModuleV1
         Dim bytRecv As Byte() = Me.SendCommand(IUsbMduable.enmPID.Default_, 0, Nothing, 10000, 3)
         If bytRecv Is Nothing Then Return False
 
-        If bytRecv(0) = 148 Then Return False
-        If bytRecv(0) = 147 Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then Return False
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
         Return False
     End Function
 
@@ -330,7 +330,7 @@ Public Class UsbModuleV1
                     TryNum = 0
                 End If
             Else
-                If bytRecv Is Nothing OrElse bytRecv(0) = 148 Then
+                If bytRecv Is Nothing OrElse bytRecv(0) = IUsbMduable.enmPID.NoAck Then
                     TryNum -= 1
                 Else
                     TryNum = 0
@@ -473,7 +473,7 @@ Public Class UsbModuleV1
                     ' A read has no NoAck case; any identifier other than 149 yields Nothing and
                     ' is retried by SendCommand.
                     Select Case bytRecv(1)
-                        Case 149 ' Ack 149 0x95
+                        Case IUsbMduable.enmPID.Response
                             If bytRecv(2) <> Block Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -508,12 +508,12 @@ Public Class UsbModuleV1
                     ' which is what callers compare against.
                     Dim result As Byte() = New Byte(0) {}
                     Select Case bytRecv(1)
-                        Case 148 ' Noack 148 0x94
-                            result(0) = 148
+                        Case IUsbMduable.enmPID.NoAck
+                            result(0) = IUsbMduable.enmPID.NoAck
                             frmMain.ShowTssl("Receive >> No Ack!")
                             Return result
 
-                        Case 147 ' Ack 147 0x93
+                        Case IUsbMduable.enmPID.Ack
                             If bytRecv(2) <> Block Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -545,12 +545,12 @@ Public Class UsbModuleV1
 
                     Dim result As Byte() = New Byte(0) {}
                     Select Case bytRecv(1)
-                        Case 148 ' Noack 148 0x94
-                            result(0) = 148
+                        Case IUsbMduable.enmPID.NoAck
+                            result(0) = IUsbMduable.enmPID.NoAck
                             frmMain.ShowTssl("Receive >> No Ack!")
                             Return result
 
-                        Case 147 ' Ack 147 0x93
+                        Case IUsbMduable.enmPID.Ack
                             If bytRecv(2) <> 1 Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -599,8 +599,8 @@ Public Class UsbModuleV1
         Dim bytRecv As Byte() = Me.SendCommand(IUsbMduable.enmPID.Write, block, bytData, 10000, 3)
         If bytRecv Is Nothing Then Return False
 
-        If bytRecv(0) = 147 Then Return True
-        If bytRecv(0) = 148 Then Return False
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then Return True
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then Return False
     End Function
 #End Region '__Commnication__
 

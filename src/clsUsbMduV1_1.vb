@@ -32,9 +32,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 148 Then
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             Return False
-        ElseIf bytRecv(0) = 147 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
         Else
             Return False
@@ -48,9 +48,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 148 Then
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             Return False
-        ElseIf bytRecv(0) = 147 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
         Else
             Return False
@@ -64,9 +64,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 148 Then
+        If bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             Return False
-        ElseIf bytRecv(0) = 147 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
         Else
             Return False
@@ -386,7 +386,7 @@ Public Class clsUsbMduV1_1
                 End If
 
             Else
-                If IsNothing(bytRecv) = True OrElse bytRecv(0) = 148 Then
+                If IsNothing(bytRecv) = True OrElse bytRecv(0) = IUsbMduable.enmPID.NoAck Then
                     TryNum -= 1
                 Else
                     TryNum = 0
@@ -528,13 +528,13 @@ Public Class clsUsbMduV1_1
                         Return Nothing
                     End If
 
-                    If bytRecv(0) <> &H23 Then
+                    If bytRecv(0) <> ByteHeadData Then
                         frmMain.ShowTssl("Receive >> HeadData incorrect.")
                         Return Nothing
                     End If
 
                     Select Case bytRecv(1)
-                        Case 149
+                        Case IUsbMduable.enmPID.Response
                             If bytRecv(2) <> Block Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -564,7 +564,7 @@ Public Class clsUsbMduV1_1
                         Return Nothing
                     End If
 
-                    If bytRecv(0) <> &H23 Then
+                    If bytRecv(0) <> ByteHeadData Then
                         frmMain.ShowTssl("Receive >> HeadData incorrect.")
                         Return Nothing
                     End If
@@ -572,15 +572,15 @@ Public Class clsUsbMduV1_1
                     Dim bytTemp(0) As Byte
 
                     Select Case bytRecv(1)
-                        Case 148
+                        Case IUsbMduable.enmPID.NoAck
                             ' A NoAck is returned as a one-byte array rather than Nothing, so
                             ' SendCommand can tell a refusal from no reply. Both cases lead to a
                             ' retry.
-                            bytTemp(0) = &H94 'NoACK
+                            bytTemp(0) = IUsbMduable.enmPID.NoAck
                             frmMain.ShowTssl("Receive >> No Ack!")
                             Return bytTemp
 
-                        Case 147
+                        Case IUsbMduable.enmPID.Ack
                             If bytRecv(2) <> Block Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -607,7 +607,7 @@ Public Class clsUsbMduV1_1
                         Return Nothing
                     End If
 
-                    If bytRecv(0) <> &H23 Then
+                    If bytRecv(0) <> ByteHeadData Then
                         frmMain.ShowTssl("Receive >> HeadData incorrect.")
                         Return Nothing
                     End If
@@ -615,12 +615,12 @@ Public Class clsUsbMduV1_1
                     Dim bytTemp(0) As Byte
 
                     Select Case bytRecv(1)
-                        Case 148
-                            bytTemp(0) = &H94 'NoACK
+                        Case IUsbMduable.enmPID.NoAck
+                            bytTemp(0) = IUsbMduable.enmPID.NoAck
                             frmMain.ShowTssl("Receive >> No Ack!")
                             Return bytTemp
 
-                        Case 147
+                        Case IUsbMduable.enmPID.Ack
                             If bytRecv(2) <> 1 Then
                                 frmMain.ShowTssl("Receive >> Block incorrect!")
                                 Return Nothing
@@ -689,9 +689,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 147 Then
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
-        ElseIf bytRecv(0) = 148 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             Return False
         End If
     End Function
@@ -712,9 +712,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 147 Then
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
-        ElseIf bytRecv(0) = 148 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             Return False
         End If
     End Function
@@ -729,9 +729,9 @@ Public Class clsUsbMduV1_1
             Return False
         End If
 
-        If bytRecv(0) = 147 Then
+        If bytRecv(0) = IUsbMduable.enmPID.Ack Then
             Return True
-        ElseIf bytRecv(0) = 148 Then
+        ElseIf bytRecv(0) = IUsbMduable.enmPID.NoAck Then
             MessageBox.Show(String.Format("Write isn't complete. Module(Block {0}) isn't Ack.", block.ToString()), "Write module - " & frmMain.ProgramName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             frmMain.ShowTssl("Module isn't Ack.")

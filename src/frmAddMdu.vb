@@ -15,11 +15,11 @@ Public Class frmAddMdu
         End If
 
         ' check duplicate IP
-        For Each ldt As ILanMduable In frmMain.Data.Modules
+        For Each mdu As ILanMduable In frmMain.Data.Modules
             ' Exact text match, so an address counts as a duplicate only when KeyIP is written the
             ' same way.
-            If IpdAddMdu.Text = ldt.KeyIP Then
-                Windows.Forms.MessageBox.Show("IP (" & ldt.KeyIP & ") is exist. Please insert new IP.", "Warning - " & frmMain.ProgramName, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
+            If IpdAddMdu.Text = mdu.KeyIP Then
+                Windows.Forms.MessageBox.Show("IP (" & mdu.KeyIP & ") is exist. Please insert new IP.", "Warning - " & frmMain.ProgramName, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
         Next

@@ -238,8 +238,8 @@ Partial Public Class frmConfig
             Me.cmbTcpServerNum.SelectedIndex = (.TcpServersEnable - 1)
 
             'TCP_Server
-            For Each j1 As clsTcpServer In .TcpServers
-               With j1
+            For Each tcpServer As clsTcpServer In .TcpServers
+               With tcpServer
                   Dim OrderTcps As Integer = .Order
                   Me.nudTcpServerPorts(OrderTcps).Value = .ListenPort
                   Me.nudTcpServerTmouts(OrderTcps).Value = .AliveTMout
@@ -247,8 +247,8 @@ Partial Public Class frmConfig
             Next
 
             'TCP_Client
-            For Each j1 As clsTcpClient In .TcpClients
-               With j1
+            For Each tcpClient As clsTcpClient In .TcpClients
+               With tcpClient
                   Dim OrderTcpc As Integer = .Order
                   Me.nudTcpcRemPorts(OrderTcpc).Value = .RemotePort
                   ' Only the first client, Order 0, can show a host name. Its IP box is zeroed,
@@ -267,8 +267,8 @@ Partial Public Class frmConfig
             Next
 
             ' UDP
-            For Each j1 As clsUdp In .UdpModes
-               With j1
+            For Each udpMode As clsUdp In .UdpModes
+               With udpMode
                   Dim OrderUdps As Integer = .Order
                   Me.nudUdpcRemPorts(OrderUdps).Value = .RemotePort
                   Me.ipdUdpcRems(OrderUdps).Text = .RemoteIP

@@ -311,15 +311,15 @@ Partial Public Class frmMain
 
 #Region "Constructor"
     Public Sub New()
-        Dim ArgDir, ProductCode, Uninstall, WinSysDir As String
+        Dim Arg, ProductCode, Uninstall, WinSysDir As String
         Dim startupInfo As ProcessStartInfo
 
         ' An argument like "/u=CODE" matches case-insensitively on the text before the first "="
         ' and runs "msiexec.exe /x CODE". Only the text between the first and second "=" is
         ' passed, and the process then ends before any control is created.
-        For Each ArgDir In Environment.GetCommandLineArgs
-            If ArgDir.Split("=")(0).ToLower = "/u" Then
-                ProductCode = ArgDir.Split("=")(1)
+        For Each Arg In Environment.GetCommandLineArgs
+            If Arg.Split("=")(0).ToLower = "/u" Then
+                ProductCode = Arg.Split("=")(1)
                 WinSysDir = Environment.GetFolderPath(Environment.SpecialFolder.System)
                 Uninstall = WinSysDir & "\msiexec.exe"
                 startupInfo = New ProcessStartInfo(Uninstall, "/x" & " " + ProductCode)
@@ -413,7 +413,7 @@ Partial Public Class frmMain
             Dim frm As New frmSelectUSB
             Dim regVirtual As RegistryKey
             Dim regSerial As RegistryKey
-            Dim isList1, isList2 As New Collection
+            Dim listUSB, listCOM As New Collection
             Dim regRefUSB As RegistryKey
             Dim regRefCOM As RegistryKey
             ' OpenSubKey returns Nothing when the key is missing, so the loop below throws and the
@@ -421,24 +421,24 @@ Partial Public Class frmMain
             regRefUSB = Registry.LocalMachine.OpenSubKey(clsDataCfg.UsbKey)
             For Each Ref As String In regRefUSB.GetSubKeyNames
                 If Ref.Contains(clsDataCfg.Model) Then
-                    isList1.Add(Ref)
+                    listUSB.Add(Ref)
                 End If
             Next
             regRefCOM = Registry.LocalMachine.OpenSubKey("HARDWARE\\DEVICEMAP\\SERIALCOMM")
 
             For Each Ref As String In regRefCOM.GetValueNames
                 If Ref.Contains("\Device\USBSER") Then
-                    isList2.Add(Ref)
+                    listCOM.Add(Ref)
                 End If
             Next
 
-            For Each strRefUSB As String In isList1
+            For Each strRefUSB As String In listUSB
                 ' Entries without "Device Parameters" or "PortName" are skipped silently.
                 Try
                     regVirtual = regRefUSB.OpenSubKey(strRefUSB)
                     regVirtual = regVirtual.OpenSubKey("Device Parameters")
                     Dim DeviceName As String = regVirtual.GetValue("PortName").ToString
-                    For Each strRefCOM As String In isList2
+                    For Each strRefCOM As String In listCOM
                         ' A USB entry counts as available only when its PortName equals the data
                         ' of a USBSER value in SERIALCOMM.
                         If DeviceName = regRefCOM.GetValue(strRefCOM).ToString Then

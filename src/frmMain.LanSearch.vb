@@ -44,7 +44,7 @@ Partial Public Class frmMain
             udpClient.EnableBroadcast = True
             Dim buff As Byte()
 
-            Dim req As Byte() = {145, 1, 1, 1, 133}
+            Dim req As Byte() = {ILanMduable.enmPID.Read, 1, 1, 1, 133}
             buff = req
 
             'broadcast = OUTPUT VALUE
@@ -82,15 +82,15 @@ Partial Public Class frmMain
                     Console.WriteLine("Receive >> PacketLength incorrect!")
                     Continue Do
                 End If
-                If CBool(recv(0) <> 149) Then
+                If recv(0) <> ILanMduable.enmPID.Response Then
                     Console.WriteLine("Receive >> Packet Indentifier isn't Response.")
                     Continue Do
                 End If
-                If CBool(Func.ToUInt16(recv, 1) <> 257) Then
+                If Func.ToUInt16(recv, 1) <> 257 Then
                     Console.WriteLine("Receive >> StartAddress incorrect!")
                     Continue Do
                 End If
-                If CBool(Func.ToUInt16(recv, 3) <> 389) Then
+                If Func.ToUInt16(recv, 3) <> 389 Then
                     Console.WriteLine("Receive >> PacketSize incorrect!")
                     Continue Do
                 End If
@@ -134,7 +134,7 @@ Partial Public Class frmMain
 #Region "Search V1.1"
             tspb1.Value = 1
             Me.Refresh()
-            req = {145, 1, 1, 2, 35}
+            req = {ILanMduable.enmPID.Read, 1, 1, 2, 35}
             buff = req
 
             'broadcast = OUTPUT VALUE
@@ -166,15 +166,15 @@ Partial Public Class frmMain
                     Console.WriteLine("Receive >> PacketLength incorrect!")
                     Continue Do
                 End If
-                If CBool(recv(0) <> 149) Then
+                If recv(0) <> ILanMduable.enmPID.Response Then
                     Console.WriteLine("Receive >> Packet Indentifier isn't Response.")
                     Continue Do
                 End If
-                If CBool(Func.ToUInt16(recv, 1) <> 257) Then
+                If Func.ToUInt16(recv, 1) <> 257 Then
                     Console.WriteLine("Receive >> StartAddress incorrect!")
                     Continue Do
                 End If
-                If CBool(Func.ToUInt16(recv, 3) <> 547) Then
+                If Func.ToUInt16(recv, 3) <> 547 Then
                     Console.WriteLine("Receive >> PacketSize incorrect!")
                     Continue Do
                 End If
@@ -209,7 +209,7 @@ Partial Public Class frmMain
 #Region "Search V1.2"
             tspb1.Value = 2
             Me.Refresh()
-            req = {145, &H46, &H46, &H46, &H46, 1, 1, 2, 145}
+            req = {ILanMduable.enmPID.Read, &H46, &H46, &H46, &H46, 1, 1, 2, 145}
             buff = req
 
             'broadcast = OUTPUT VALUE
@@ -245,18 +245,18 @@ Partial Public Class frmMain
                     Continue Do
                 End If
 
-                If recv(0) <> 149 Then
+                If recv(0) <> ILanMduable.enmPID.Response Then
                     Console.WriteLine("Receive >> Packet Indentifier isn't Response.")
                     Continue Do
 
                 End If
                 Console.WriteLine(recv.Length.ToString)
 
-                If CBool(Func.ToUInt16(recv, 5) <> 257) Then
+                If Func.ToUInt16(recv, 5) <> 257 Then
                     Console.WriteLine("Receive >> StartAddress incorrect!")
                     Continue Do
                 End If
-                If CBool(Func.ToUInt16(recv, 7) <> 657) Then
+                If Func.ToUInt16(recv, 7) <> 657 Then
                     Console.WriteLine("Receive >> PacketSize incorrect!")
                     Continue Do
                 End If
@@ -375,10 +375,10 @@ Partial Public Class frmMain
         dgvMdu.RowCount = Data.Modules.Count
         For Each ro As DataGridViewRow In dgvMdu.Rows
             ' Grid rows are 0-based and Data is indexed from 1.
-            Dim maxVss As ILanMduable = Data(ro.Index + 1)
-            ro.Cells(dgvMdu.Columns("cModuleName").Index).Value = maxVss.Name
-            ro.Cells(dgvMdu.Columns("cMacAddress").Index).Value = maxVss.MacAddress
-            ro.Cells(dgvMdu.Columns("cIPAddress").Index).Value = maxVss.KeyIP
+            Dim mdu As ILanMduable = Data(ro.Index + 1)
+            ro.Cells(dgvMdu.Columns("cModuleName").Index).Value = mdu.Name
+            ro.Cells(dgvMdu.Columns("cMacAddress").Index).Value = mdu.MacAddress
+            ro.Cells(dgvMdu.Columns("cIPAddress").Index).Value = mdu.KeyIP
         Next
         If (Data.Modules.Count = 0) Then
             spc1.Panel1.Enabled = False

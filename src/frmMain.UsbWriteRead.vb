@@ -161,15 +161,15 @@ Partial Class frmMain
 
                     ' In this branch every server gets the port and timeout of the first control,
                     ' so all enabled servers share one listen port and one alive timeout.
-                    For Each h As clsTcpServer In .TcpServers
-                        With h
+                    For Each tcpServer As clsTcpServer In .TcpServers
+                        With tcpServer
                             .ListenPort = Me.nudTcpServerPorts(0).Value
                             .AliveTMout = Me.nudTcpServerTmouts(0).Value
                         End With
                     Next
 
-                    For Each g As clsTcpClient In .TcpClients
-                        With g
+                    For Each tcpClient As clsTcpClient In .TcpClients
+                        With tcpClient
                             ' Order is used as an index into the control arrays, so every client's
                             ' Order must lie within the bounds of ipdTcpcRems and nudTcpcRemPorts.
                             Dim index As Integer = .Order
@@ -298,8 +298,8 @@ Partial Class frmMain
 
                     .TcpServersEnable() = Me.cmbTcpServerNum.SelectedIndex + 1
 
-                    For Each h As clsTcpServer In .TcpServers
-                        With h
+                    For Each tcpServer As clsTcpServer In .TcpServers
+                        With tcpServer
                             ' Here each server takes its own row of controls by Order, unlike the
                             ' branch above, so the server control arrays need an entry for every
                             ' Order value.
@@ -310,8 +310,8 @@ Partial Class frmMain
                         End With
                     Next
 
-                    For Each g As clsTcpClient In .TcpClients
-                        With g
+                    For Each tcpClient As clsTcpClient In .TcpClients
+                        With tcpClient
                             Dim index As Integer = .Order
 
                             .RemotePort = Me.nudTcpcRemPorts(index).Value
@@ -336,8 +336,8 @@ Partial Class frmMain
                         End With
                     Next
 
-                    For Each h As clsUdp In .UdpModes
-                        With h
+                    For Each udpMode As clsUdp In .UdpModes
+                        With udpMode
                             Dim index As Integer = .Order
 
                             .RemotePort = Me.nudUdpcRemPorts(index).Value

@@ -2,8 +2,8 @@ Imports Microsoft.Win32
 
 Public Class frmSelectUSB
 
-    Dim HKLM As RegistryKey
-    Dim SUBKY As RegistryKey
+    Dim regRefUSB As RegistryKey
+    Dim regVirtual As RegistryKey
     Public portName As String
     Public colUsbAvailable As New Collection
 
@@ -11,9 +11,9 @@ Public Class frmSelectUSB
         Try
             ' Collection indexes start at 1, so the zero-based combo index is shifted by one. Any
             ' registry failure returns the text "Not Open Port" but still closes with OK.
-            SUBKY = HKLM.OpenSubKey(colUsbAvailable(cmbSelect.SelectedIndex + 1))
-            SUBKY = SUBKY.OpenSubKey("Device Parameters")
-            portName = SUBKY.GetValue("PortName").ToString
+            regVirtual = regRefUSB.OpenSubKey(colUsbAvailable(cmbSelect.SelectedIndex + 1))
+            regVirtual = regVirtual.OpenSubKey("Device Parameters")
+            portName = regVirtual.GetValue("PortName").ToString
         Catch ex As Exception
             portName = "Not Open Port"
         End Try
@@ -26,14 +26,14 @@ Public Class frmSelectUSB
 
     Private Sub frmSelectUSB_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "Select Module. - " & frmMain.ProgramName
-        HKLM = Registry.LocalMachine.OpenSubKey(clsDataCfg.UsbKey)
+        regRefUSB = Registry.LocalMachine.OpenSubKey(clsDataCfg.UsbKey)
         Dim element As String
         ' Each entry is a subkey name under clsDataCfg.UsbKey. The combo items follow the
         ' collection order, so the combo index maps back to the same entry.
         For Each element In colUsbAvailable
-            SUBKY = HKLM.OpenSubKey(element)
-            SUBKY = SUBKY.OpenSubKey("Device Parameters")
-            portName = SUBKY.GetValue("PortName").ToString
+            regVirtual = regRefUSB.OpenSubKey(element)
+            regVirtual = regVirtual.OpenSubKey("Device Parameters")
+            portName = regVirtual.GetValue("PortName").ToString
             cmbSelect.Items.Add(element & " : " & portName)
         Next
 
