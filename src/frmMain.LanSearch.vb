@@ -42,13 +42,11 @@ Partial Public Class frmMain
             ' UI thread waits.
             Me.Refresh()
             udpClient.EnableBroadcast = True
-            Dim buff As Byte()
 
             Dim req As Byte() = {ILanMduable.enmPID.Read, 1, 1, 1, 133}
-            buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
+            udpClient.Send(req, req.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.0")
             Dim loopCount As Integer = 1
             ' The loop ends only when Receive throws. A reply with Err.Number 5 ends this round,
@@ -135,10 +133,9 @@ Partial Public Class frmMain
             tspb1.Value = 1
             Me.Refresh()
             req = {ILanMduable.enmPID.Read, 1, 1, 2, 35}
-            buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
+            udpClient.Send(req, req.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.1")
             loopCount = 1
             Do While True
@@ -210,10 +207,9 @@ Partial Public Class frmMain
             tspb1.Value = 2
             Me.Refresh()
             req = {ILanMduable.enmPID.Read, &H46, &H46, &H46, &H46, 1, 1, 2, 145}
-            buff = req
 
             'broadcast = OUTPUT VALUE
-            udpClient.Send(buff, buff.Length, BroadcastIP, 8888)
+            udpClient.Send(req, req.Length, BroadcastIP, 8888)
             Console.WriteLine("Waiting for broadcast V1.2")
             loopCount = 1
             Do While True
