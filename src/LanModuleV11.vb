@@ -16,7 +16,7 @@ Public Class LanModuleV11
     ''' </summary>
     Private m_bytData(289) As Byte
 
-#Region "ILanMdable"
+#Region "ILanMduable"
     Public Property Name As String Implements ILanMduable.Name
         Get
             Return MyBase.Name
