@@ -178,6 +178,8 @@ Partial Public Class frmMain
                     End With
                 Next
 
+                ipdUdpDes1.Text = .DesIPLow
+                ipdUdpDes2.Text = .DesIPUp
                 nudUdpSorPort.Value = .SourceUDPPort
 
                 With .PortCfg

@@ -43,7 +43,10 @@ Public Class UsbTests
                        For i As Integer = 1 To 3
                            Dim form As frmMain = Attach(Ui.MainForm, i, modules(i - 1))
                            Assert.True(form.Data.mduUSB.ReadModuleConfig)
+                           ' A V1.1 module shown over empty UDP destination boxes, as on a fresh start, fills them with its own.
+                           If i = 2 Then form.ipdUdpDes1.Text = "" : form.ipdUdpDes2.Text = ""
                            Ui.Invoke(form, "RefreshControl")
+                           If i = 2 Then Assert.Equal({CStr(CallByName(form.Data.mduUSB, "DesIPLow", CallType.Get)), CStr(CallByName(form.Data.mduUSB, "DesIPUp", CallType.Get))}, {form.ipdUdpDes1.Text, form.ipdUdpDes2.Text})
                            Assert.Equal({"USB-V1." & (i - 1), "127.0.0." & (i + 1), "115200", "64"}, {form.txtName.Text, form.IpAddressBox.Text, form.cmbBaudRate.Text, form.nudPakLen.Text})
                            If i = 1 Then
                                ' Connected as Connect shows it, a V1.0 module in UDP mode shows its one destination row on the Operation Mode tab.
